@@ -1,0 +1,361 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Dim sign_Indicator As Integer
+    Dim fl As Integer
+    Dim lines() As String
+    Dim exitt As String
+
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents Button12 As System.Windows.Forms.Button
+    Friend WithEvents Button14 As System.Windows.Forms.Button
+    Friend WithEvents Button15 As System.Windows.Forms.Button
+    Friend WithEvents Button16 As System.Windows.Forms.Button
+    Friend WithEvents Button17 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents Button19 As System.Windows.Forms.Button
+    Friend WithEvents Button20 As System.Windows.Forms.Button
+    Friend WithEvents Button21 As System.Windows.Forms.Button
+    Friend WithEvents Button26 As System.Windows.Forms.Button
+    Friend WithEvents Button28 As System.Windows.Forms.Button
+    Friend WithEvents displayText As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Friend WithEvents Button52 As System.Windows.Forms.Button
+    Friend WithEvents Button33 As System.Windows.Forms.Button
+    Friend WithEvents Button32 As System.Windows.Forms.Button
+    Friend WithEvents Button31 As System.Windows.Forms.Button
+    Friend WithEvents Button30 As System.Windows.Forms.Button
+    Friend WithEvents Button29 As System.Windows.Forms.Button
+    Friend WithEvents Button27 As System.Windows.Forms.Button
+
+    ''' <summary>
+    ''' The position is saved only when the window is really closing, not hidden to the tray and not
+    ''' minimized.
+    ''' </summary>
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+        Try
+            Dim PositionX0 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "x", Nothing)
+            Dim PositionY0 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "y", Nothing)
+            If NotifyIcon1.Visible = True Then
+                Exit Sub
+            ElseIf Me.WindowState = FormWindowState.Minimized Then
+                Exit Sub
+            ElseIf PositionX0 <> 0 And PositionY0 <> 0 Then
+                ' Saves only a position whose top-left corner is above and to the left of the
+                ' primary screen's working-area size.
+                If Me.Left < Screen.PrimaryScreen.WorkingArea.Width And Me.Top < Screen.PrimaryScreen.WorkingArea.Height Then
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "x", Me.Left)
+                    My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "y", Me.Top)
+                End If
+            End If
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbCrLf & ex.Message & "(error-29)"
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' When exitt is 1 and the "form Notify Icon" value is 1, closing hides the window to the tray
+    ''' instead of closing. Any exception before e.Cancel is set lets the close go ahead, and the
+    ''' error is logged to Form2.
+    ''' </summary>
+    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        Try
+            ' exitt is a String, so this comparison depends on VB's late conversion. men4 sets it
+            ' to 0 first so that Application.Exit is not cancelled here.
+            If exitt = 1 Then
+                If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "form Notify Icon", Nothing) = 1 Then
+                    Me.WindowState = FormWindowState.Minimized
+                    Me.Hide()
+                    NotifyIcon1.Visible = True
+                    NotifyIcon1.Icon = New System.Drawing.Icon(Application.StartupPath & "\calc.ico")
+                    ' lines must hold at least 177 entries, because indices 172 to 176 label the
+                    ' tray icon and its menu.
+                    NotifyIcon1.Text = lines(172)
+                    Dim m1 As New System.Windows.Forms.ContextMenuStrip
+                    Dim m1_o1 As New ToolStripMenuItem
+                    m1_o1.Text = lines(173)
+                    m1_o1.Tag = "1"
+                    AddHandler m1_o1.Click, AddressOf men1
+                    m1.Items.Add(m1_o1)
+                    Dim m1_o2 As New ToolStripMenuItem
+                    m1_o2.Text = lines(174)
+                    m1_o2.Tag = "2"
+                    AddHandler m1_o2.Click, AddressOf men2
+                    m1.Items.Add(m1_o2)
+                    Dim m1_o3 As New ToolStripMenuItem
+                    m1_o3.Text = lines(175)
+                    m1_o3.Tag = "3"
+                    AddHandler m1_o3.Click, AddressOf men3
+                    m1.Items.Add(m1_o3)
+                    Dim m1_o5 As New ToolStripMenuItem
+                    m1_o5.Text = lines(176)
+                    m1_o5.Tag = "4"
+                    AddHandler m1_o5.Click, AddressOf men4
+                    m1.Items.Add(m1_o5)
+                    NotifyIcon1.ContextMenuStrip = m1
+
+                    ' Double-clicking the tray icon restores the window through men5.
+                    AddHandler NotifyIcon1.DoubleClick, AddressOf men5
+
+                    If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 0 Then
+                        m1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+                    End If
+                    If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 1 Then
+                        m1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
+                    End If
+                    ' An empty string keeps the default color. A stored value is converted to an
+                    ' Integer and read as a packed ARGB color.
+                    Dim color As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
+                    Dim forecolor As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
+                    If color.Length <> 0 Then
+                        m1.BackColor = System.Drawing.Color.FromArgb(color)
+                    End If
+                    If forecolor.Length <> 0 Then
+                        m1.ForeColor = System.Drawing.Color.FromArgb(forecolor)
+                    End If
+                    ' This is the step that keeps the application running. It must stay after all
+                    ' the menu setup.
+                    e.Cancel = True
+                End If
+            End If
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbCrLf & ex.Message & "(error-28)"
+        End Try
+    End Sub
+
+    Private Sub men5()
+
+        Me.Show()
+        Me.WindowState = FormWindowState.Normal
+        NotifyIcon1.Visible = False
+    End Sub
+
+    Private Sub men1()
+        WindowState = FormWindowState.Normal
+        ShowInTaskbar = True
+        Me.Show()
+        Me.Visible = False
+    End Sub
+
+    Private Sub men2()
+        Try
+            Process.Start(Application.StartupPath + "\menu.exe")
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbCrLf & ex.Message
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+        End Try
+
+    End Sub
+
+    Private Sub men3()
+        AboutBox1.Show()
+
+    End Sub
+
+    Private Sub men4()
+        exitt = 0
+        Application.Exit()
+    End Sub
+
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        Try
+
+            ' Hotkeys fire only with Ctrl held. The key is lowercased before the comparison, so
+            ' the registry values must be lowercase letters. These checks run before the built-in
+            ' Ctrl+C, X and V handling, so a hotkey set to one of those letters triggers both
+            ' actions.
+            If Char.ToLower(ChrW(e.KeyCode)) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "Journal", Nothing) And e.Control Then
+                Form3.Show()
+            End If
+            If Char.ToLower(ChrW(e.KeyCode)) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "Menu", Nothing) And e.Control Then
+                Process.Start(Application.StartupPath + "\menu.exe")
+            End If
+            If Char.ToLower(ChrW(e.KeyCode)) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "Converter", Nothing) And e.Control Then
+                Process.Start(Application.StartupPath + "\converter.exe")
+            End If
+            If Char.ToLower(ChrW(e.KeyCode)) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "reference material", Nothing) And e.Control Then
+                Process.Start(Application.StartupPath + "\reference material.exe")
+            End If
+            If Char.ToLower(ChrW(e.KeyCode)) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "settings", Nothing) And e.Control Then
+                Process.Start(Application.StartupPath + "\Setting velrivan.exe")
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+        End Try
+
+        If e.KeyCode = Keys.Back Then
+            Button26_Click(Button26, e)
+        End If
+
+        ' Enter acts the same as the "=" key.
+        If e.KeyCode = Keys.Enter Then
+            Button21.Focus()
+            Button21_Click(Button21, e)
+
+        End If
+        If e.KeyCode = Keys.C And e.Control Then
+            Try
+                My.Computer.Clipboard.SetText(displayText.Text)
+            Catch ex As Exception
+
+            End Try
+
+        End If
+
+        If e.KeyCode = Keys.X And e.Control Then
+            Try
+                My.Computer.Clipboard.SetText(displayText.Text)
+                ' This assumes Label1 ends with the current display text. If it is shorter, Remove
+                ' throws after the clipboard has already been set, and displayText is left
+                ' unchanged.
+                Label1.Text = Label1.Text.Remove(Label1.Text.Length - displayText.Text.Length, displayText.Text.Length)
+                displayText.Text = ""
+            Catch ex As Exception
+
+            End Try
+        End If
+
+        If e.KeyCode = Keys.V And e.Control Then
+            Try
+                ' Only numeric clipboard text is pasted. It replaces the display but is appended
+                ' to Label1. If sign_Indicator is neither 0 nor 1, nothing is pasted, but fl is
+                ' still set to 1.
+                If IsNumeric(My.Computer.Clipboard.GetText) Then
+                    If sign_Indicator = 0 Then
+                        displayText.Text = My.Computer.Clipboard.GetText
+                        Label1.Text += My.Computer.Clipboard.GetText
+                    ElseIf sign_Indicator = 1 Then
+                        displayText.Text = My.Computer.Clipboard.GetText
+                        Label1.Text += My.Computer.Clipboard.GetText
+                        sign_Indicator = 0
+                    End If
+                    fl = 1
+                End If
+            Catch ex As Exception
+
+            End Try
+
+        End If
+
+    End Sub
+
+    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+
+        ' The checks are separate Ifs, not ElseIf. A registry key equal to a built-in key
+        ' therefore fires both handlers.
+        If Char.ToLower(e.KeyChar) = "1" Then
+            e.Handled = True
+            Button1_Click(Button1, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "2" Then
+            e.Handled = True
+            Button2_Click(Button2, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "3" Then
+            e.Handled = True
+            Button3_Click(Button3, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "4" Then
+            e.Handled = True
+            Button4_Click(Button4, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "5" Then
+            e.Handled = True
+            Button5_Click(Button5, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "6" Then
+            e.Handled = True
+            Button6_Click(Button6, e)
+        End If
+        ' Key 7 calls Button8 and key 8 calls Button7. The button numbers do not follow the
+        ' digits.
+        If Char.ToLower(e.KeyChar) = "7" Then
+            e.Handled = True
+            Button8_Click(Button8, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "8" Then
+            e.Handled = True
+            Button7_Click(Button7, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "9" Then
+            e.Handled = True
+            Button9_Click(Button9, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "0" Then
+            e.Handled = True
+            Button11_Click(Button11, e)
+        End If
+        ' Both comma and period go to Button12, so either decimal key works.
+        If Char.ToLower(e.KeyChar) = "," Then
+            e.Handled = True
+            Button12_Click(Button12, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "." Then
+            e.Handled = True
+            Button12_Click(Button12, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "+" Then
+            e.Handled = True
+            Button14_Click(Button14, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "-" Then
+            e.Handled = True
+            Button15_Click(Button15, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "*" Then
+            e.Handled = True
+            Button16_Click(Button16, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "/" Then
+            e.Handled = True
+            Button17_Click(Button17, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "c" Then
+            e.Handled = True
+            Button18_Click(Button18, e)
+        End If
+        ' This is the Cyrillic "с", so the key also works under a Russian keyboard layout.
+        If Char.ToLower(e.KeyChar) = "с" Then
+            e.Handled = True
+            Button18_Click(Button18, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "%" Then
+            e.Handled = True
+            Button19_Click(Button19, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "^" Then
+            e.Handled = True
+            Button20_Click(Button20, e)
+        End If
+        If Char.ToLower(e.KeyChar) = "=" Then
+            e.Handled = True
+            Button21_Click(Button21, e)
+        End If
+
+        If Char.ToLower(e.KeyChar) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "key r N", Nothing) Then
+            e.Handled = True
+            Button28_Click(Button28, e)
+        End If
+        If Char.ToLower(e.KeyChar) = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\hotkeys", "key r E", Nothing) Then
+            e.Handled = True
+            Button52_Click(Button52, e)
+        End If
+        ' Form2 is where the catch blocks in this form append error text.
+        If Char.ToLower(e.KeyChar) = "`" Then
+            e.Handled = True
+            Form2.Show()
+        End If
+    End Sub
+
+End Class ' Form1

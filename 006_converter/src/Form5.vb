@@ -1,0 +1,279 @@
+Partial Public Class Form5
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+
+    ''' <summary>
+    ''' Holds the raw registry value, which is Nothing when the Round entry has never been written.
+    ''' </summary>
+    Dim readValue1
+    ''' <summary>
+    ''' Captions shown in the lists; categories and units are matched by text equality, so every
+    ''' caption must be distinct.
+    ''' </summary>
+    Dim metr, Dyuĭm, ft, Yard, Milya, Kilometr, Detsimetr, Santimetr, Millimetr As String
+    Dim Liga, Furlong, Chyeĭn, Rod, Versta, Kosaya_sazhen, Sazhen, Arshin, Lokot, Vershok, Kabel As String
+    Dim Morskaya_milya, Kelvin, Tselsiĭ, Farengyeĭt, Tonna, Tsentner, Kilogramm, Milligramm, Mikrogramm As String
+    Dim gramm, Yedinitsa_atomnoĭ_massy, Pound, Untsiya, Drahma, Gran, Dlina, Temperatura, MassaVes As String
+    Dim kb_mb, baĭt, kilobaĭt, megabaĭt, gigabaĭt, terabaĭt, petabaĭt As String
+    Dim scorost, kmS, MS, km, mSS, vrem, vek, goG, goU, kaM, ned, syd, chas, MIN, sec As String
+    ''' <summary>
+    ''' Refills both unit lists with the same units in the same order for the chosen category;
+    ''' clearing the lists drops any earlier unit selection.
+    ''' </summary>
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+
+        If ComboBox1.SelectedItem = Dlina Then
+            ComboBox3.Items.Clear()
+
+            ComboBox3.Items.Add(metr)
+            ComboBox3.Items.Add(Dyuĭm)
+
+            ComboBox3.Items.Add(ft)
+            ComboBox3.Items.Add(Yard)
+            ComboBox3.Items.Add(Milya)
+            ComboBox3.Items.Add(Kilometr)
+            ComboBox3.Items.Add(Detsimetr)
+            ComboBox3.Items.Add(Santimetr)
+            ComboBox3.Items.Add(Millimetr)
+            ComboBox3.Items.Add(Liga)
+            ComboBox3.Items.Add(Furlong)
+            ComboBox3.Items.Add(Chyeĭn)
+            ComboBox3.Items.Add(Rod)
+            ComboBox3.Items.Add(Versta)
+            ComboBox3.Items.Add(Kosaya_sazhen)
+            ComboBox3.Items.Add(Sazhen)
+            ComboBox3.Items.Add(Arshin)
+            ComboBox3.Items.Add(Lokot)
+            ComboBox3.Items.Add(Vershok)
+            ComboBox3.Items.Add(Kabel)
+            ComboBox3.Items.Add(Morskaya_milya)
+
+            ComboBox2.Items.Clear()
+
+            ComboBox2.Items.Add(metr)
+            ComboBox2.Items.Add(Dyuĭm)
+
+            ComboBox2.Items.Add(ft)
+            ComboBox2.Items.Add(Yard)
+            ComboBox2.Items.Add(Milya)
+            ComboBox2.Items.Add(Kilometr)
+            ComboBox2.Items.Add(Detsimetr)
+            ComboBox2.Items.Add(Santimetr)
+            ComboBox2.Items.Add(Millimetr)
+            ComboBox2.Items.Add(Liga)
+            ComboBox2.Items.Add(Furlong)
+            ComboBox2.Items.Add(Chyeĭn)
+            ComboBox2.Items.Add(Rod)
+            ComboBox2.Items.Add(Versta)
+            ComboBox2.Items.Add(Kosaya_sazhen)
+            ComboBox2.Items.Add(Sazhen)
+            ComboBox2.Items.Add(Arshin)
+            ComboBox2.Items.Add(Lokot)
+            ComboBox2.Items.Add(Vershok)
+            ComboBox2.Items.Add(Kabel)
+            ComboBox2.Items.Add(Morskaya_milya)
+        End If
+        If ComboBox1.SelectedItem = Temperatura Then
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add(Kelvin)
+            ComboBox2.Items.Add(Tselsiĭ)
+            ComboBox2.Items.Add(Farengyeĭt)
+            ComboBox3.Items.Clear()
+            ComboBox3.Items.Add(Kelvin)
+            ComboBox3.Items.Add(Tselsiĭ)
+            ComboBox3.Items.Add(Farengyeĭt)
+        End If
+        If ComboBox1.SelectedItem = MassaVes Then
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add(Tonna)
+            ComboBox2.Items.Add(Tsentner)
+            ComboBox2.Items.Add(Kilogramm)
+            ComboBox2.Items.Add(gramm)
+            ComboBox2.Items.Add(Milligramm)
+            ComboBox2.Items.Add(Mikrogramm)
+            ComboBox2.Items.Add(Yedinitsa_atomnoĭ_massy)
+            ComboBox2.Items.Add(Pound)
+            ComboBox2.Items.Add(Untsiya)
+            ComboBox2.Items.Add(Drahma)
+            ComboBox2.Items.Add(Gran)
+            ComboBox3.Items.Clear()
+            ComboBox3.Items.Add(Tonna)
+            ComboBox3.Items.Add(Tsentner)
+            ComboBox3.Items.Add(Kilogramm)
+            ComboBox3.Items.Add(gramm)
+            ComboBox3.Items.Add(Milligramm)
+            ComboBox3.Items.Add(Mikrogramm)
+            ComboBox3.Items.Add(Yedinitsa_atomnoĭ_massy)
+            ComboBox3.Items.Add(Pound)
+            ComboBox3.Items.Add(Untsiya)
+            ComboBox3.Items.Add(Drahma)
+            ComboBox3.Items.Add(Gran)
+        End If
+        If ComboBox1.SelectedItem = kb_mb Then
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add(baĭt)
+            ComboBox2.Items.Add(kilobaĭt)
+            ComboBox2.Items.Add(megabaĭt)
+            ComboBox2.Items.Add(gigabaĭt)
+            ComboBox2.Items.Add(terabaĭt)
+            ComboBox2.Items.Add(petabaĭt)
+            ComboBox3.Items.Clear()
+            ComboBox3.Items.Add(baĭt)
+            ComboBox3.Items.Add(kilobaĭt)
+            ComboBox3.Items.Add(megabaĭt)
+            ComboBox3.Items.Add(gigabaĭt)
+            ComboBox3.Items.Add(terabaĭt)
+            ComboBox3.Items.Add(petabaĭt)
+        End If
+        If ComboBox1.SelectedItem = scorost Then
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add(kmS)
+            ComboBox2.Items.Add(MS)
+            ComboBox2.Items.Add(km)
+            ComboBox2.Items.Add(mSS)
+            ComboBox3.Items.Clear()
+            ComboBox3.Items.Add(kmS)
+            ComboBox3.Items.Add(MS)
+            ComboBox3.Items.Add(km)
+            ComboBox3.Items.Add(mSS)
+        End If
+        If ComboBox1.SelectedItem = vrem Then
+            ComboBox2.Items.Clear()
+            ComboBox2.Items.Add(vek)
+            ComboBox2.Items.Add(goG)
+            ComboBox2.Items.Add(goU)
+            ComboBox2.Items.Add(kaM)
+            ComboBox2.Items.Add(ned)
+            ComboBox2.Items.Add(syd)
+            ComboBox2.Items.Add(chas)
+            ComboBox2.Items.Add(MIN)
+            ComboBox2.Items.Add(sec)
+            ComboBox3.Items.Clear()
+            ComboBox3.Items.Add(vek)
+            ComboBox3.Items.Add(goG)
+            ComboBox3.Items.Add(goU)
+            ComboBox3.Items.Add(kaM)
+            ComboBox3.Items.Add(ned)
+            ComboBox3.Items.Add(syd)
+            ComboBox3.Items.Add(chas)
+            ComboBox3.Items.Add(MIN)
+            ComboBox3.Items.Add(sec)
+        End If
+    End Sub
+
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
+        ' An unselected list yields Nothing, which equals "" in this comparison, so conversion
+        ' waits until both units are chosen and a number is typed.
+        If ComboBox3.SelectedItem = "" Then
+        Else
+            If TextBox1.Text.Length = 0 Then Exit Sub
+            madly_P()
+        End If
+    End Sub
+    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
+        ' Same guard as the other unit list, with the roles swapped.
+        If ComboBox2.SelectedItem = "" Then
+        Else
+            If TextBox1.Text.Length = 0 Then Exit Sub
+            madly_P()
+        End If
+    End Sub
+
+    Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
+        'двойка проверка , является ли введенный символ числом
+        e.Handled = True
+        ' Blocks every key except digits, backspace and the current culture's decimal separator.
+        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = chart() Then e.Handled = False
+    End Sub
+
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
+        madly_P()
+    End Sub
+
+    Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
+        e.Handled = True
+        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = chart() Then e.Handled = False
+    End Sub
+
+    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
+        'округление знаков после запятой 
+        'читаем
+        readValue1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
+        ' A missing registry entry converts to 0 here.
+        Dim round As Integer = readValue1
+        ' "0" means results are shown exactly as produced, without rounding.
+        If readValue1 = "0" Then Exit Sub
+        Dim txt1 As Decimal = TextBox2.Text
+        ' Math.Round on Decimal rounds halves to even, so with 4 places 1.00005 gives 1.0000 and
+        ' 1.00015 gives 1.0002. Assigning Text runs this handler again with the rounded value.
+        TextBox2.Text = Math.Round(txt1, round)
+    End Sub
+
+    ''' <summary>
+    ''' Stores the chosen number of places per user, then forces a fresh conversion so the shown
+    ''' result uses it at once.
+    ''' </summary>
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged
+        If RadioButton1.Checked = True Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "4")
+            'получаем нужную вешчь 
+            Button1_Click_1(Button1, e)
+        End If
+    End Sub
+
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
+        If RadioButton2.Checked = True Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "6")
+            'получаем нужную вешчь 
+            Button1_Click_1(Button1, e)
+        End If
+    End Sub
+
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton3.CheckedChanged
+        If RadioButton3.Checked = True Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "10")
+            'получаем нужную вешчь 
+            Button1_Click_1(Button1, e)
+        End If
+    End Sub
+
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+        If RadioButton4.Checked = True Then
+            ' "0" turns rounding off rather than rounding to whole numbers.
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "0")
+            'получаем нужную вешчь 
+            Button1_Click_1(Button1, e)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Appending a character and removing it leaves the input as it was, but raises TextChanged
+    ''' twice, which reruns the conversion.
+    ''' </summary>
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        TextBox1.Text &= 1
+        TextBox1.Text = TextBox1.Text.Remove(TextBox1.Text.Length - 1, 1)
+    End Sub
+
+    ''' <summary>
+    ''' Returns the current culture's decimal separator: 0.5 becomes "0.5" or "0,5", and one
+    ''' character from position 2 gives "." or ",".
+    ''' </summary>
+    Function chart() As String
+        ' Relies on 0.5 formatting as one digit, the separator, then one digit.
+        Dim dece As String = 0.5
+        dece = Mid(dece, 2, Len(dece) - 2)
+        Return dece
+    End Function
+
+End Class

@@ -1,0 +1,56 @@
+Imports System.IO
+Imports System.IO.Packaging
+Imports System.Drawing.Drawing2D
+Imports System.Text
+Imports System.Media
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button22 As System.Windows.Forms.Button
+    Friend WithEvents Button23 As System.Windows.Forms.Button
+    Friend WithEvents Button24 As System.Windows.Forms.Button
+    Friend WithEvents Button18 As System.Windows.Forms.Button
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox10 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox11 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Button25 As System.Windows.Forms.Button
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TabPage12 As System.Windows.Forms.TabPage
+    Friend WithEvents CheckBox8 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox9 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox10 As System.Windows.Forms.CheckBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+
+    Dim lines As String() '전체 라인 배열
+
+    Private Sub Form1_KeyPress(sender As Object, e As KeyPressEventArgs)
+        If Char.ToLower(e.KeyChar) = "`" Then
+            ' Marking it handled keeps the backtick out of the focused control.
+            e.Handled = True
+            errorForm.Show()
+        End If
+    End Sub
+    Private Sub Form1_Load(sender As Object, e As System.EventArgs)
+        Try
+            Me.PictureBox3.Hide()
+            ' If this throws (for example, the registry value is missing), loads() and the frame
+            ' extension are skipped and the error is logged below.
+            lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+            loads()
+            Dim hWnd As IntPtr = Me.Handle     'Provide the hWnd of the form you want to extend
+            ' The third value is the top inset, set to the form's height so the glass frame covers
+            ' the whole client height. sender must be the form, because Height is looked up at run
+            ' time.
+            Dim marInset As New Rectangle(0, 0, sender.Height, 0)  'Construct the rectangle to indicate margins: left, right, top & bottom
+            DwmExtendFrameIntoClientArea(hWnd, marInset)     'Call the ExtendFrame into client area
+        Catch ex As Exception
+            errorForm.RichTextBox1.Text += vbCrLf & ex.Message & "(error - 1)"
+        End Try
+    End Sub
+
+End Class
