@@ -213,6 +213,7 @@ Public Class Form1
         ' read as UTF-16 (Encoding.Unicode), and each language file needs at least 219 lines,
         ' because entries up to lines(218) are used.
         lines = System.IO.File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        Label1.Text = lines(102)
         If My.Computer.Network.IsAvailable = False Then
             Label1.Text = lines(104)
             ' reg holds the status so that a later language switch can redraw Label1. A value of 0
@@ -221,7 +222,6 @@ Public Class Form1
             reg = 0
         End If
         Me.Text = lines(101)
-        Label1.Text = lines(102)
         Button1.Text = lines(216)
         Button2.Text = lines(217)
         Button3.Text = lines(218)
