@@ -66,3 +66,36 @@ Public Module Suite
         Loop While Now < stopAt
     End Sub
 End Module
+
+Public Module Processes
+    ''' <summary>
+    ''' Waits up to ten seconds for a process started from that exe (under Mono every managed
+    ''' process is named mono-sgen, so its command line tells), ends every one found, and tells
+    ''' whether one appeared.
+    ''' </summary>
+    Public Function Appeared(exe As String) As Boolean
+        Dim stopAt = Now.AddSeconds(10)
+        Do
+            Dim found = Process.GetProcesses().Where(Function(p) CommandLine(p.Id).Contains("/" & exe & ChrW(0))).ToArray()
+            If found.Length > 0 Then
+                For Each p In found
+                    Try
+                        p.Kill()
+                    Catch ex As InvalidOperationException
+                    End Try
+                Next
+                Return True
+            End If
+            Threading.Thread.Sleep(100)
+        Loop While Now < stopAt
+        Return False
+    End Function
+
+    Private Function CommandLine(id As Integer) As String
+        Try
+            Return IO.File.ReadAllText("/proc/" & id & "/cmdline")
+        Catch ex As IO.IOException
+            Return ""
+        End Try
+    End Function
+End Module

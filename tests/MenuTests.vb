@@ -1,0 +1,63 @@
+Imports Microsoft.Win32
+
+Public Class MenuTests
+    Private Function Started() As menu.Form1
+        Dim f As New menu.Form1
+        Answering(Sub() f.Show())
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StartLoadsTheIconsTooltipsAndTopMostSetting()
+        Fresh()
+        Registry.SetValue(Key & "\menu", "ToolTip", 1)
+        Registry.SetValue(Key & "\menu", "top most", 0)
+        Dim l = Lines("en.lng")
+        Using f = Started()
+            Dim icons = {f.PictureBox1, f.PictureBox2, f.PictureBox3, f.PictureBox4, f.PictureBox5, f.PictureBox6, f.PictureBox7}
+            Assert.All(icons, Sub(p) Assert.NotNull(p.Image))
+            Assert.Equal({l(94), l(95), l(96), l(97), l(98), l(99), l(215)}, icons.Select(Function(p) f.ToolTip1.GetToolTip(p)).ToArray())
+            Assert.False(f.TopMost)
+            Assert.NotNull(Value("other", "ver menu"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TopMostOneKeepsTheBarOnTopAndNoToolTipSettingLeavesNoTooltips()
+        Fresh()
+        Registry.SetValue(Key & "\menu", "top most", 1)
+        Using f = Started()
+            Assert.True(f.TopMost)
+            Assert.Equal("", f.ToolTip1.GetToolTip(f.PictureBox1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HoverLiftsAnIconAndLeavingLowersIt()
+        Fresh()
+        Using f = Started()
+            Raise(f.PictureBox4, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
+            Assert.Equal(10, f.PictureBox4.Top)
+            Raise(f.PictureBox4, "OnMouseLeave", EventArgs.Empty)
+            Assert.Equal(20, f.PictureBox4.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AProgramThatIsNotThereShowsTheLaunchFailure()
+        Fresh()
+        Using f = Started()
+            Dim said = Answering(Sub() Raise(f.PictureBox3, "OnClick", EventArgs.Empty))
+            Assert.NotEqual("", said.Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnUnregisteredUserIsSentToPrimaryWindowAndTheBarCloses()
+        Fresh(reg:=Nothing)
+        Dim f As New menu.Form1
+        Answering(Sub() f.Show())
+        Assert.True(Appeared("primary window.exe"))
+        Assert.True(f.IsDisposed)
+    End Sub
+End Class
