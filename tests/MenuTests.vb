@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 Public Class MenuTests
     Private Function Started() As menu.Form1
         Dim f As New menu.Form1
@@ -10,8 +8,8 @@ Public Class MenuTests
     <Fact>
     Public Sub StartLoadsTheIconsTooltipsAndTopMostSetting()
         Fresh()
-        Registry.SetValue(Key & "\menu", "ToolTip", 1)
-        Registry.SetValue(Key & "\menu", "top most", 0)
+        Stored("menu", "ToolTip", 1)
+        Stored("menu", "top most", 0)
         Dim l = Lines("en.lng")
         Using f = Started()
             Dim icons = {f.PictureBox1, f.PictureBox2, f.PictureBox3, f.PictureBox4, f.PictureBox5, f.PictureBox6, f.PictureBox7}
@@ -25,7 +23,7 @@ Public Class MenuTests
     <Fact>
     Public Sub TopMostOneKeepsTheBarOnTopAndNoToolTipSettingLeavesNoTooltips()
         Fresh()
-        Registry.SetValue(Key & "\menu", "top most", 1)
+        Stored("menu", "top most", 1)
         Using f = Started()
             Assert.True(f.TopMost)
             Assert.Equal("", f.ToolTip1.GetToolTip(f.PictureBox1))

@@ -1,9 +1,7 @@
-Imports primary_window
-
 Public Class PrimaryWindowTests
-    Private Function Started(language As String) As Form1
+    Private Function Started(language As String) As primary_window.Form1
         Fresh(language, Nothing)
-        Dim f As New Form1
+        Dim f As New primary_window.Form1
         Answering(Sub() f.Show())
         Return f
     End Function

@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' What the tests share: a clean registry key for the suite, a way to raise a control's event as
 ''' Windows Forms does, and a closer for the message boxes the programs show.
@@ -7,11 +5,21 @@ Imports Microsoft.Win32
 Public Module Suite
     Public Const Key As String = "HKEY_CURRENT_USER\Software\velrivan.5.x"
 
-    ''' <summary>Empties the suite's key and sets the values every program checks at start.</summary>
+    ''' <summary>
+    ''' Empties the suite's key and sets the values every program checks at start, written through at
+    ''' once (as every value set with Stored) so that a program started next reads them.
+    ''' </summary>
     Public Sub Fresh(Optional language As String = "en.lng", Optional reg As String = "1")
         Registry.CurrentUser.DeleteSubKeyTree("Software\velrivan.5.x", False)
-        If language IsNot Nothing Then Registry.SetValue(Key & "\Language", "Language", language)
-        If reg IsNot Nothing Then Registry.SetValue(Key & "\reg", "reg", reg)
+        If language IsNot Nothing Then Stored("Language", "Language", language)
+        If reg IsNot Nothing Then Stored("reg", "reg", reg)
+    End Sub
+
+    Public Sub Stored(path As String, name As String, value As Object)
+        Using k = Registry.CurrentUser.CreateSubKey("Software\velrivan.5.x\" & path)
+            k.SetValue(name, value)
+            k.Flush()
+        End Using
     End Sub
 
     Public Function Value(path As String, name As String) As Object
@@ -35,7 +43,7 @@ Public Module Suite
 
     ''' <summary>
     ''' Runs action; every message box it opens is answered with answer and its text is returned,
-    ''' one line per box.
+    ''' one line per box, with the message of any exception its event handlers let out.
     ''' </summary>
     Public Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As String
         Dim seen As New Text.StringBuilder
@@ -48,11 +56,16 @@ Public Module Suite
                                    End If
                                Next
                            End Sub
+        ' An exception out of an event handler would show Windows Forms' error dialog; it is told as
+        ' a box too.
+        Dim failed As Threading.ThreadExceptionEventHandler = Sub(sender, e) seen.AppendLine(e.Exception.Message)
+        AddHandler Application.ThreadException, failed
         t.Start()
         Try
             action()
         Finally
             t.Stop()
+            RemoveHandler Application.ThreadException, failed
         End Try
         Return seen.ToString()
     End Function
@@ -89,6 +102,22 @@ Public Module Processes
             Threading.Thread.Sleep(100)
         Loop While Now < stopAt
         Return False
+    End Function
+
+    ''' <summary>
+    ''' Runs a program of the suite as a user starts it and waits for it to end, pressing Enter in each
+    ''' window it shows under its own title (its message boxes). Returns the exit code.
+    ''' </summary>
+    Public Function RunToEnd(exe As String, Optional arguments As String = "") As Integer
+        Dim p = Process.Start(New ProcessStartInfo("mono", """" & Application.StartupPath & "/" & exe & """ " & arguments) With {.UseShellExecute = False})
+        Dim title = IO.Path.GetFileNameWithoutExtension(exe)
+        Dim stopAt = Now.AddSeconds(30)
+        While Not p.WaitForExit(500) AndAlso Now < stopAt
+            Process.Start("sh", "-c ""for w in $(xdotool search --onlyvisible --name '^" & title & "$'); do xdotool windowfocus $w key Return; done"" 2>/dev/null").WaitForExit()
+        End While
+        If Not p.HasExited Then p.Kill()
+        p.WaitForExit()
+        Return p.ExitCode
     End Function
 
     Private Function CommandLine(id As Integer) As String

@@ -1,0 +1,50 @@
+Public Class SkinTests
+    Private Function Started() As velrivan_skin.Form1
+        Dim f As New velrivan_skin.Form1
+        Answering(Sub() f.Show())
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub StartLoadsTheFlagsAndRecordsTheVersion()
+        Fresh()
+        Using f = Started()
+            Assert.NotNull(f.PictureBox1.Image)
+            Assert.NotNull(f.PictureBox2.Image)
+            Assert.NotNull(Value("other", "ver skin"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ResizingKeepsTheFlagsThirtyPixelsApartFromTheRightEdge()
+        Fresh()
+        Using f = Started()
+            f.Width = 900
+            f.Width = 721
+            ' The designer's 60-pixel flags give 631 and 541; Mono's font scaling may widen them.
+            Dim flag = f.PictureBox2.Width
+            Assert.Equal(721 - flag - 30, f.PictureBox2.Left)
+            Assert.Equal(721 - 2 * (flag + 30), f.PictureBox1.Left)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HoverDropsAFlagAndLeavingLiftsIt()
+        Fresh()
+        Using f = Started()
+            Raise(f.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
+            Assert.Equal(20, f.PictureBox1.Top)
+            Raise(f.PictureBox1, "OnMouseLeave", EventArgs.Empty)
+            Assert.Equal(12, f.PictureBox1.Top)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnUnregisteredUserIsSentToPrimaryWindowAndTheWindowCloses()
+        Fresh(reg:="0")
+        Dim f As New velrivan_skin.Form1
+        Answering(Sub() f.Show())
+        Assert.True(Appeared("primary window.exe"))
+        Assert.True(f.IsDisposed)
+    End Sub
+End Class
