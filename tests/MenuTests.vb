@@ -42,6 +42,15 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub ClickingAnIconStartsItsProgramFromTheSuitesFolder()
+        Fresh()
+        Using f = Started()
+            Raise(f.PictureBox2, "OnClick", EventArgs.Empty)
+            Assert.True(Appeared("converter.exe"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AProgramThatIsNotThereShowsTheLaunchFailure()
         Fresh()
         Using f = Started()

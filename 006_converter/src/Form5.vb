@@ -276,4 +276,74 @@ Partial Public Class Form5
         Return dece
     End Function
 
+    ''' <summary>
+    ''' Size of each unit in its category's base unit: metre, kilogram, byte, metre per second and
+    ''' second. Temperatures are not listed; madly_P converts them through kelvin.
+    ''' </summary>
+    Dim size As New Dictionary(Of String, Double)
+
+    Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        metr = "метр" : Dyuĭm = "дюйм" : ft = "фут" : Yard = "ярд" : Milya = "миля" : Kilometr = "километр"
+        Detsimetr = "дециметр" : Santimetr = "сантиметр" : Millimetr = "миллиметр" : Liga = "лига" : Furlong = "фурлонг"
+        Chyeĭn = "чейн" : Rod = "род" : Versta = "верста" : Kosaya_sazhen = "косая сажень" : Sazhen = "сажень"
+        Arshin = "аршин" : Lokot = "локоть" : Vershok = "вершок" : Kabel = "кабельтов" : Morskaya_milya = "морская миля"
+        Kelvin = "Кельвин" : Tselsiĭ = "Цельсий" : Farengyeĭt = "Фаренгейт"
+        Tonna = "тонна" : Tsentner = "центнер" : Kilogramm = "килограмм" : gramm = "грамм" : Milligramm = "миллиграмм"
+        Mikrogramm = "микрограмм" : Yedinitsa_atomnoĭ_massy = "единица атомной массы" : Pound = "фунт"
+        Untsiya = "унция" : Drahma = "драхма" : Gran = "гран"
+        baĭt = "байт" : kilobaĭt = "килобайт" : megabaĭt = "мегабайт" : gigabaĭt = "гигабайт" : terabaĭt = "терабайт" : petabaĭt = "петабайт"
+        kmS = "км/с" : MS = "м/с" : km = "км/ч" : mSS = "миль/ч"
+        vek = "век" : goG = "григорианский год" : goU = "юлианский год" : kaM = "календарный месяц" : ned = "неделя"
+        syd = "сутки" : chas = "час" : MIN = "минута" : sec = "секунда"
+        Dlina = "Длина" : Temperatura = "Температура" : MassaVes = "Масса (вес)" : kb_mb = "Информация (КБ, МБ)" : scorost = "Скорость" : vrem = "Время"
+
+        Dim units() As String = {metr, Dyuĭm, ft, Yard, Milya, Kilometr, Detsimetr, Santimetr, Millimetr, Liga, Furlong, Chyeĭn, Rod, Versta, Kosaya_sazhen, Sazhen, Arshin, Lokot, Vershok, Kabel, Morskaya_milya,
+            Tonna, Tsentner, Kilogramm, gramm, Milligramm, Mikrogramm, Yedinitsa_atomnoĭ_massy, Pound, Untsiya, Drahma, Gran,
+            baĭt, kilobaĭt, megabaĭt, gigabaĭt, terabaĭt, petabaĭt, kmS, MS, km, mSS, vek, goG, goU, kaM, ned, syd, chas, MIN, sec}
+        Dim sizes() As Double = {1, 0.0254, 0.3048, 0.9144, 1609.344, 1000, 0.1, 0.01, 0.001, 4828.032, 201.168, 20.1168, 5.0292, 1066.8, 2.48, 2.1336, 0.7112, 0.4572, 0.04445, 185.2, 1852,
+            1000, 100, 1, 0.001, 0.000001, 0.000000001, 1.6605390666E-27, 0.45359237, 0.028349523125, 0.0017718451953125, 0.00006479891,
+            1, 1024, 1024 ^ 2, 1024 ^ 3, 1024 ^ 4, 1024 ^ 5, 1000, 1, 1 / 3.6, 0.44704, 3155695200, 31556952, 31557600, 2629746, 604800, 86400, 3600, 60, 1}
+        For i As Integer = 0 To units.Length - 1
+            size(units(i)) = sizes(i)
+        Next
+        ComboBox1.Items.AddRange(New Object() {Dlina, Temperatura, MassaVes, kb_mb, scorost, vrem})
+
+        readValue1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
+        If readValue1 = "4" Then RadioButton1.Checked = True
+        If readValue1 = "6" Then RadioButton2.Checked = True
+        If readValue1 = "10" Then RadioButton3.Checked = True
+        If readValue1 = "0" Then RadioButton4.Checked = True
+        ' Setting velrivan's version table reads this value.
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver con", My.Application.Info.Version)
+        ' The two options Setting velrivan writes for the converter.
+        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "top most", Nothing) = 1 Then Me.TopMost = True
+        If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "no panel r", Nothing) = 1 Then Panel1.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' Converts TextBox1's number from the unit chosen in ComboBox2 to the unit chosen in ComboBox3 and
+    ''' writes it into TextBox2 as a Decimal, the form TextBox2_TextChanged reads back. Temperatures go
+    ''' through kelvin, the other units through their category's base unit. Nothing is written while
+    ''' the number or a unit is missing, or for a result past the Decimal range.
+    ''' </summary>
+    Sub madly_P()
+        Dim number As Double
+        If ComboBox2.SelectedItem Is Nothing Or ComboBox3.SelectedItem Is Nothing Then Exit Sub
+        If Not Double.TryParse(TextBox1.Text, number) Then Exit Sub
+        Dim unitFrom As String = ComboBox2.SelectedItem
+        Dim unitTo As String = ComboBox3.SelectedItem
+        Dim result As Double
+        If ComboBox1.SelectedItem = Temperatura Then
+            If unitFrom = Tselsiĭ Then number = number + 273.15
+            If unitFrom = Farengyeĭt Then number = (number - 32) * 5 / 9 + 273.15
+            result = number
+            If unitTo = Tselsiĭ Then result = number - 273.15
+            If unitTo = Farengyeĭt Then result = (number - 273.15) * 9 / 5 + 32
+        Else
+            result = number * size(unitFrom) / size(unitTo)
+        End If
+        If Math.Abs(result) > Decimal.MaxValue Then Exit Sub
+        TextBox2.Text = CDec(result)
+    End Sub
+
 End Class
