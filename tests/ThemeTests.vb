@@ -1,5 +1,3 @@
-Imports System.IO.Packaging
-
 ''' <summary>File themes velrivan, run as the shell runs it with a .velrivan file as its argument.</summary>
 Public Class ThemeTests
     Private ReadOnly AppData As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".config", "File themes velrivan", "File themes velrivan", "5.0.0.0")

@@ -29,7 +29,7 @@ Partial Class AboutBox1
         'PictureBox1
         '
         Me.PictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox1.Image = My.Resources.Resources.jalvezoHead
+        Me.PictureBox1.Image = My.Resources.Resources.msoftHead
         Me.PictureBox1.Location = New System.Drawing.Point(80, 149)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(255, 97)

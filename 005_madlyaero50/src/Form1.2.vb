@@ -1,7 +1,7 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Try
             Dim lng As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
@@ -81,6 +81,7 @@ Partial Public Class Form1
                     ' The saved size is text; a non-numeric value throws and is logged as error-4.
                     Me.Width = X
                     Me.Height = Y
+                    modVELRIVAN = True
                 End If
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-4)"
@@ -316,7 +317,7 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub Form1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Form1_MouseDown(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         'move form
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "mouse move", Nothing) = 1 Then
             ' A maximized form is not dragged.
@@ -335,7 +336,7 @@ Partial Public Class Form1
         End If
 
     End Sub
-    Private Sub Form1_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Form1_Paint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         'aero
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\aero velrivan", "no aero", Nothing) = 1 Then
 
@@ -405,6 +406,42 @@ Partial Public Class Form1
         fl = 1
         Label1.Text &= 5
 
+    End Sub
+
+    ''' <summary>
+    ''' Button2's entry rule for any key: on 0 the text is appended to the display, on 1 it replaces
+    ''' the display and sign_Indicator returns to 0; Label1 gets it in either case.
+    ''' </summary>
+    Private Sub entry(ByVal key As String)
+        If sign_Indicator = 0 Then displayText.Text = displayText.Text & key _
+        Else : If sign_Indicator = 1 Then displayText.Text = key : sign_Indicator = 0
+
+        fl = 1
+        Label1.Text &= key
+    End Sub
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        entry(1)
+    End Sub
+    Private Sub Button6_Click(sender As System.Object, e As System.EventArgs) Handles Button6.Click
+        entry(6)
+    End Sub
+    Private Sub Button7_Click(sender As System.Object, e As System.EventArgs) Handles Button7.Click
+        ' Button7 is the "8" key.
+        entry(8)
+    End Sub
+    Private Sub Button8_Click(sender As System.Object, e As System.EventArgs) Handles Button8.Click
+        ' Button8 is the "7" key.
+        entry(7)
+    End Sub
+    Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
+        entry(9)
+    End Sub
+    Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
+        entry(0)
+    End Sub
+    Private Sub Button12_Click(sender As System.Object, e As System.EventArgs) Handles Button12.Click
+        ' The decimal key enters its own text, the culture's separator or the saved one.
+        entry(Button12.Text)
     End Sub
 
 End Class

@@ -408,4 +408,86 @@ Partial Public Class Form1
         displayText.Text = memoryVariable
     End Sub
 #End Region
+#Region "operators"
+    ''' <summary>
+    ''' Called just before an operator or a constant is written into Label1. When the last
+    ''' calculation was finished with "=" and its result is still on the display, the tape starts
+    ''' again from that result, so "12 + 7=19" followed by + reads "19 + ".
+    ''' </summary>
+    Private Sub znak()
+        Dim i As Integer = Label1.Text.LastIndexOf("=")
+        If i >= 0 AndAlso Label1.Text.Substring(i + 1).Trim() = displayText.Text Then Label1.Text = displayText.Text
+    End Sub
+    ''' <summary>
+    ''' Button48's rule for the binary operators: the pending operation is folded in first, then
+    ''' this one waits for the next number. Operations chain left to right.
+    ''' </summary>
+    Private Sub operation(ByRef bit As Integer, ByVal sign As String)
+        If displayText.Text.Length <> 0 Then
+            Calculate()
+            reset_SignBits()
+            bit = 1
+            sign_Indicator = 1
+            znak()
+            Label1.Text = Label1.Text & " " & sign & " "
+        End If
+    End Sub
+    Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
+        operation(addBit, "+")
+    End Sub
+    Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
+        operation(subBit, "-")
+    End Sub
+    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
+        operation(multBit, "*")
+    End Sub
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        operation(divBit, "/")
+    End Sub
+    Private Sub Button19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button19.Click
+        operation(modBit, "%")
+    End Sub
+    Private Sub Button20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button20.Click
+        operation(powerBit, "^")
+    End Sub
+    ''' <summary>
+    ''' "=": finishes the pending operation, shows the result, writes "=" and the result after the
+    ''' tape and records that line in the journal.
+    ''' </summary>
+    Private Sub Button21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button21.Click
+        If displayText.Text.Length <> 0 Then
+            Calculate()
+            reset_SignBits()
+            sign_Indicator = 1
+            Label1.Text = Label1.Text & "=" & displayText.Text
+            Form3.RichTextBox1.AppendText(Label1.Text & vbNewLine)
+        End If
+    End Sub
+    ''' <summary>C: clears the display, the tape and the pending operation.</summary>
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+        displayText.Text = ""
+        Label1.Text = ""
+        reset_SignBits()
+        variable1 = 0
+        sign_Indicator = 0
+    End Sub
+    ''' <summary>±: negates the number on the display; the tape's tail follows it.</summary>
+    Private Sub Button13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button13.Click
+        If displayText.Text.Length <> 0 And Not displayText.Text = Button12.Text Then
+            If Label1.Text.EndsWith(displayText.Text) Then Label1.Text = Label1.Text.Remove(Label1.Text.Length - displayText.Text.Length)
+            displayText.Text = -displayText.Text
+            Label1.Text &= displayText.Text
+            ' The negated number is the one being entered: further digits extend it.
+            sign_Indicator = 0
+            fl = 1
+        End If
+    End Sub
+    ''' <summary>←: drops the last character of the display and of the tape.</summary>
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+        If displayText.Text.Length <> 0 Then
+            displayText.Text = displayText.Text.Remove(displayText.Text.Length - 1)
+            If Label1.Text.Length <> 0 Then Label1.Text = Label1.Text.Remove(Label1.Text.Length - 1)
+        End If
+    End Sub
+#End Region
 End Class

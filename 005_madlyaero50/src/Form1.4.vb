@@ -144,4 +144,205 @@ Partial Public Class Form1
     End Sub
 
 
+
+#Region "saved look (as Setting velrivan's layout editor applies it)"
+    Dim fontButton As String
+    ''' <summary>The saved key font name (form\button font name).</summary>
+    ReadOnly Property font_Button As Object
+        Get
+            Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", Nothing)
+        End Get
+    End Property
+    ''' <summary>The saved key font size (form\button size).</summary>
+    ReadOnly Property sizetButton As Object
+        Get
+            Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
+        End Get
+    End Property
+
+    ''' <summary>The 52 keys in number order: buttons()(0) is Button1.</summary>
+    Private Function buttons() As Button()
+        Return New Button() {Button1, Button2, Button3, Button4, Button5, Button6, Button7, Button8, Button9, Button10, Button11, Button12, Button13, Button14, Button15, Button16, Button17, Button18, Button19, Button20, Button21, Button22, Button23, Button24, Button25, Button26, Button27, Button28, Button29, Button30, Button31, Button32, Button33, Button34, Button35, Button36, Button37, Button38, Button39, Button40, Button41, Button42, Button43, Button44, Button45, Button46, Button47, Button48, Button49, Button50, Button51, Button52}
+    End Function
+
+    ''' <summary>Every key takes Button1's colour.</summary>
+    Private Sub button_color()
+        Try
+            For Each b In buttons()
+                b.BackColor = Button1.BackColor
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-43)"
+        End Try
+    End Sub
+
+    ''' <summary>Every key takes Button1's text colour.</summary>
+    Private Sub forceColor()
+        Try
+            For Each b In buttons()
+                b.ForeColor = Button1.ForeColor
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-40)"
+        End Try
+    End Sub
+
+    ''' <summary>Every key is drawn flat until hovered.</summary>
+    Private Sub style_button()
+        Try
+            For Each b In buttons()
+                b.FlatStyle = Windows.Forms.FlatStyle.Popup
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-45)"
+        End Try
+    End Sub
+
+    ''' <summary>Every key takes Button1's picture and is drawn flat until hovered.</summary>
+    Private Sub ImageButton_load()
+        Try
+            For Each b In buttons()
+                b.BackgroundImage = Button1.BackgroundImage
+                b.FlatStyle = Windows.Forms.FlatStyle.Popup
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-37)"
+        End Try
+    End Sub
+
+    ''' <summary>Key pictures are stretched over the keys.</summary>
+    Private Sub buttonImageS()
+        Try
+            For Each b In buttons()
+                b.BackgroundImageLayout = ImageLayout.Stretch
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-41)"
+        End Try
+    End Sub
+
+    ''' <summary>The display's picture is stretched over the display.</summary>
+    Private Sub displayImageS()
+        Try
+            Panel1.BackgroundImageLayout = ImageLayout.Stretch
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-42)"
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Keys 2 to 26 take Button1's font; Button27 gets the saved second font (form\button font name 2
+    ''' and button size 2, in pixels) and keys 29 to 51 take it. &lt; and &gt; keep theirs.
+    ''' </summary>
+    Private Sub FontButton_load()
+        Try
+            fontButton = font_Button
+            Dim fontname As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name 2", vbNullString)
+            Dim fontsizebutton As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size 2", vbNullString)
+            For Each b In buttons().Skip(1).Take(25)
+                b.Font = Button1.Font
+            Next
+            Button27.Font = New Font(fontname, fontsizebutton, FontStyle.Regular, GraphicsUnit.Pixel)
+            For Each b In buttons().Skip(28).Take(23)
+                b.Font = Button27.Font
+            Next
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-46)"
+        End Try
+    End Sub
+
+    ''' <summary>Both display lines take the saved display font (form\display2 font and size, in pixels).</summary>
+    Private Sub displayFont()
+        Try
+            Dim fon As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", Nothing)
+            Dim siz As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", Nothing)
+            If siz.Length <> 0 And fon.Length <> 0 Then
+                Label1.Font = New System.Drawing.Font(fon, siz, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+                displayText.Font = New System.Drawing.Font(fon, siz, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+            End If
+            displayText.Show()
+            Label1.Show()
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-44)"
+        End Try
+    End Sub
+
+    ''' <summary>The display's place from the "displaylocation" file: X, then Y.</summary>
+    Private Sub displPoz()
+        Try
+            Dim lines() As String = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaylocation")
+            Panel1.Location = New Point(lines(0), lines(1))
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-20)"
+        End Try
+    End Sub
+
+    ''' <summary>The display's size from the "displaySize" file: width, then height.</summary>
+    Private Sub displSize()
+        Try
+            Dim lines() As String = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaySize")
+            Panel1.Size = New Size(lines(0), lines(1))
+        Catch ex As Exception
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-21)"
+        End Try
+    End Sub
+#End Region
+
+#Region "expand and collapse"
+    ''' <summary>0 widens the window, 1 narrows it.</summary>
+    Dim formSizeTimer As Integer
+    ''' <summary>True once Load has applied the saved size, whose widths the animation then uses.</summary>
+    Dim modVELRIVAN As Boolean
+
+    Private Sub Button28_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button28.Click
+        formSizeTimer = 0
+        FormSize.Enabled = True
+        Button28.Hide()
+    End Sub
+
+    Private Sub Button52_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button52.Click
+        If Me.Width <= My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormX", Nothing) Then Exit Sub
+        formSizeTimer = 1
+        Button28.Show()
+        FormSize.Enabled = True
+    End Sub
+
+    ''' <summary>
+    ''' Moves the width toward fullX (widening) or NormX (narrowing) by "animation setting": 0 slides
+    ''' by "animation speed" pixels a tick, 1 fades out by "animation speed opacity", changes the
+    ''' width and fades back in through FormSize2, 2 jumps at once. Without a saved size it slides
+    ''' 5 pixels a tick between 339 and 663.
+    ''' </summary>
+    Private Sub FormSize_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormSize.Tick
+        Dim animation_setting As Object = 0, animation_speed As Object = 5, animation_speed_opacity As Object = 0
+        Dim normX As Object = 339, fullX As Object = 663
+        If modVELRIVAN = True Then
+            animation_setting = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation setting", Nothing)
+            animation_speed = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed", Nothing)
+            animation_speed_opacity = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", Nothing)
+            normX = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormX", Nothing)
+            fullX = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "fullX", Nothing)
+        End If
+        Dim target As Object = If(formSizeTimer = 0, fullX, normX)
+        If animation_setting = 0 Then
+            If formSizeTimer = 0 Then Me.Width = Me.Width + animation_speed Else Me.Width = Me.Width - animation_speed
+            If (formSizeTimer = 0 And Me.Width >= fullX) Or (formSizeTimer = 1 And Me.Width <= normX) Then FormSize.Enabled = False
+        ElseIf animation_setting = 1 Then
+            Me.Opacity = Me.Opacity - animation_speed_opacity
+            If Me.Opacity = 0 Then
+                Me.Width = target
+                FormSize2.Enabled = True
+                FormSize.Enabled = False
+            End If
+        ElseIf animation_setting = 2 Then
+            Me.Width = target
+            FormSize.Enabled = False
+        End If
+    End Sub
+
+    Private Sub FormSize2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormSize2.Tick
+        Me.Opacity = Me.Opacity + My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", Nothing)
+        If Me.Opacity = 1 Then FormSize2.Enabled = False
+    End Sub
+#End Region
 End Class

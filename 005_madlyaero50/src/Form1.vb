@@ -6,6 +6,25 @@ Partial Public Class Form1
     Dim lines() As String
     Dim exitt As String
 
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As Rectangle) As Integer
+    End Function
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Object) As Integer
+    Public Declare Sub ReleaseCapture Lib "user32" ()
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Integer) As Integer
+    Private Declare Function TrackPopupMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal wFlags As Integer, ByVal x As Integer, ByVal y As Integer, ByVal nReserved As Integer, ByVal hwnd As IntPtr, ByVal lprc As Integer) As Integer
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Sub DwmIsCompositionEnabled(ByRef enabledptr As Integer)
+    End Sub
+
+    Public Sub New()
+        ' The language file is read before Load, which takes its captions by position.
+        lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        InitializeComponent()
+        ' Closing hides the calculator to the tray when "form Notify Icon" is 1; men4 sets 0 to exit.
+        exitt = 1
+    End Sub
+
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents Button4 As System.Windows.Forms.Button
@@ -42,7 +61,7 @@ Partial Public Class Form1
     ''' The position is saved only when the window is really closing, not hidden to the tray and not
     ''' minimized.
     ''' </summary>
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
             Dim PositionX0 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "x", Nothing)
             Dim PositionY0 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "y", Nothing)
@@ -68,7 +87,7 @@ Partial Public Class Form1
     ''' instead of closing. Any exception before e.Cancel is set lets the close go ahead, and the
     ''' error is logged to Form2.
     ''' </summary>
-    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' exitt is a String, so this comparison depends on VB's late conversion. men4 sets it
             ' to 0 first so that Application.Exit is not cancelled here.
@@ -167,7 +186,7 @@ Partial Public Class Form1
         Application.Exit()
     End Sub
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
 
             ' Hotkeys fire only with Ctrl held. The key is lowercased before the comparison, so
@@ -250,7 +269,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Form1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
         ' The checks are separate Ifs, not ElseIf. A registry key equal to a built-in key
         ' therefore fires both handlers.
@@ -356,6 +375,20 @@ Partial Public Class Form1
             e.Handled = True
             Form2.Show()
         End If
+    End Sub
+
+    ''' <summary>The display's context menu does what Ctrl+C, Ctrl+X and Ctrl+V do.</summary>
+    Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1_KeyDown(Me, New KeyEventArgs(Keys.Control Or Keys.C))
+    End Sub
+    Private Sub CutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1_KeyDown(Me, New KeyEventArgs(Keys.Control Or Keys.X))
+    End Sub
+    Private Sub PasteToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1_KeyDown(Me, New KeyEventArgs(Keys.Control Or Keys.V))
+    End Sub
+    Private Sub JournalToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form3.Show()
     End Sub
 
 End Class ' Form1

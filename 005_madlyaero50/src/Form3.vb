@@ -102,4 +102,9 @@ Public Class Form3
         RichTextBox1.Text = ""
     End Sub
 
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' The journal's text goes onto the page inside its margins.
+        e.Graphics.DrawString(RichTextBox1.Text, RichTextBox1.Font, Brushes.Black, e.MarginBounds)
+    End Sub
+
 End Class
