@@ -4,7 +4,7 @@
 cd "$(dirname "$0")"
 ./build.sh || exit 1
 home=$(mktemp -d)
-mkdir -p /windows/temp
+mkdir -p /windows/temp && { [ -e /Windows ] || ln -s /windows /Windows; } && { [ -e /windows/Temp ] || ln -s temp /windows/Temp; }
 HOME="$home" LANG=en_US.UTF-8 MONO_IOMAP=all LD_PRELOAD="$PWD/bin/libwinpath.so" \
   xvfb-run -a mono bin/xunit.console.exe bin/tests.dll -noappdomain -parallel none "$@" | tee "$home/out.txt"
 summary=$(grep -E "Total: [0-9]+" "$home/out.txt" | tail -n 1)

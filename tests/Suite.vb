@@ -42,8 +42,9 @@ Public Module Suite
     End Sub
 
     ''' <summary>
-    ''' Runs action; every message box it opens is answered with answer and its text is returned,
-    ''' one line per box, with the message of any exception its event handlers let out.
+    ''' Runs action; every message box or dialog it opens is answered with answer, and the texts of
+    ''' the message boxes are returned, one line per box, with the message of any exception its
+    ''' event handlers let out.
     ''' </summary>
     Public Function Answering(action As Action, Optional answer As DialogResult = DialogResult.OK) As String
         Dim seen As New Text.StringBuilder
@@ -52,8 +53,9 @@ Public Module Suite
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                    If f.GetType().Name = "MessageBoxForm" Then
                                        seen.AppendLine(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
-                                       f.DialogResult = answer
                                    End If
+                                   ' Message boxes and the common dialogs are Windows Forms' own forms.
+                                   If f.GetType().Assembly Is GetType(Form).Assembly Then f.DialogResult = answer
                                Next
                            End Sub
         ' An exception out of an event handler would show Windows Forms' error dialog; it is told as

@@ -54,7 +54,7 @@ Public Class Form1
                 ' The temp files are cleared first because the later File.Copy does not overwrite.
                 ' Also, ExtractFromPackage skips parts the package lacks, so a leftover file from
                 ' an earlier theme would otherwise be installed as if it came from this one.
-                File.Delete("\windows\temp\themes.velrivan")
+                File.Delete("\windows\temp\Themes.velrivan")
             End If
             If File.Exists("\windows\temp\buttonPoz") Then
                 File.Delete("\windows\temp\buttonPoz")

@@ -308,7 +308,7 @@ Partial Public Class Form1
     ''' Releasing the capture and posting a caption hit makes Windows start a normal title-bar drag,
     ''' which moves the borderless window. This is skipped while maximized.
     ''' </summary>
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             ReleaseCapture()
             SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)

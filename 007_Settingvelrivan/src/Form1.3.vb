@@ -466,4 +466,60 @@ Partial Public Class Form1
         Panel3.Show()
         PictureBox1.Show()
     End Sub
+
+    ''' <summary>1 checked, 0 unchecked, as CheckBox1-7 write theirs.</summary>
+    Private Sub CheckBox8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox8.CheckedChanged
+        If CheckBox8.CheckState = CheckState.Checked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\update", "no update", 1)
+        If CheckBox8.CheckState = CheckState.Unchecked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\update", "no update", 0)
+    End Sub
+
+    Private Sub CheckBox9_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox9.CheckedChanged
+        If CheckBox9.CheckState = CheckState.Checked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\aero velrivan", "no aero", 1)
+        If CheckBox9.CheckState = CheckState.Unchecked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\aero velrivan", "no aero", 0)
+    End Sub
+
+    Private Sub CheckBox10_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox10.CheckedChanged
+        If CheckBox10.CheckState = CheckState.Checked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", 1)
+        If CheckBox10.CheckState = CheckState.Unchecked Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", 0)
+    End Sub
+
+    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
+        My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "rounding numbers", NumericUpDown1.Value)
+    End Sub
+
+    Private Sub PictureBox3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
+        errorForm.Show()
+    End Sub
+
+    ''' <summary>The context menu's colours, stored like the display colour: ARGB in a DWord.</summary>
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+        Dim cd2 As New ColorDialog
+        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+        End If
+    End Sub
+
+    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
+        Dim cd2 As New ColorDialog
+        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+        End If
+    End Sub
+
+    ''' <summary>The about box's glow colour, stored by name, as the about box reads it.</summary>
+    Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
+        Dim cd2 As New ColorDialog
+        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", cd2.Color.Name)
+        End If
+    End Sub
+
+    ''' <summary>The calculator's display font, name and size, as Button9 stores the key font.</summary>
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
+        Dim cd3 As New FontDialog
+        If (cd3.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", cd3.Font.Name)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", cd3.Font.Size)
+        End If
+    End Sub
 End Class

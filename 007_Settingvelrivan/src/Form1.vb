@@ -28,14 +28,27 @@ Partial Public Class Form1
 
     Dim lines As String() '전체 라인 배열
 
-    Private Sub Form1_KeyPress(sender As Object, e As KeyPressEventArgs)
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As Rectangle) As Integer
+    End Function
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Sub DwmIsCompositionEnabled(ByRef enabledptr As Integer)
+    End Sub
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As Object) As Integer
+    Public Declare Sub ReleaseCapture Lib "user32" ()
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Integer) As Integer
+    Private Declare Function TrackPopupMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal wFlags As Integer, ByVal x As Integer, ByVal y As Integer, ByVal nReserved As Integer, ByVal hwnd As IntPtr, ByVal lprc As Integer) As Integer
+    Const WM_NCLBUTTONDOWN As Integer = &HA1
+    Const HT_CAPTION As Integer = 2
+
+    Private Sub Form1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If Char.ToLower(e.KeyChar) = "`" Then
             ' Marking it handled keeps the backtick out of the focused control.
             e.Handled = True
             errorForm.Show()
         End If
     End Sub
-    Private Sub Form1_Load(sender As Object, e As System.EventArgs)
+    Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Me.PictureBox3.Hide()
             ' If this throws (for example, the registry value is missing), loads() and the frame
@@ -48,6 +61,8 @@ Partial Public Class Form1
             ' time.
             Dim marInset As New Rectangle(0, 0, sender.Height, 0)  'Construct the rectangle to indicate margins: left, right, top & bottom
             DwmExtendFrameIntoClientArea(hWnd, marInset)     'Call the ExtendFrame into client area
+            ' The error indicator shows while the error log holds text.
+            If errorForm.RichTextBox1.Text.Length <> 0 Then PictureBox3.Show()
         Catch ex As Exception
             errorForm.RichTextBox1.Text += vbCrLf & ex.Message & "(error - 1)"
         End Try

@@ -1,6 +1,10 @@
 Partial Class Form2
     Inherits System.Windows.Forms.Form
 
+    Friend WithEvents FormSize2 As System.Windows.Forms.Timer
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+
     Friend WithEvents Button28 As System.Windows.Forms.Button
     Friend WithEvents Button26 As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel

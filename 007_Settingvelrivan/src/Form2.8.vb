@@ -19,6 +19,14 @@ Partial Public Class Form2
     ''' Releases mouse capture from the window in the current thread that holds it.
     ''' </summary>
     Public Declare Sub ReleaseCapture Lib "user32" ()
+    Private Declare Function GetSystemMenu Lib "user32" (ByVal hwnd As IntPtr, ByVal bRevert As Integer) As Integer
+    Private Declare Function TrackPopupMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal wFlags As Integer, ByVal x As Integer, ByVal y As Integer, ByVal nReserved As Integer, ByVal hwnd As IntPtr, ByVal lprc As Integer) As Integer
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As Rectangle) As Integer
+    End Function
+    <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
+    Public Shared Sub DwmIsCompositionEnabled(ByRef enabledptr As Integer)
+    End Sub
 
     ''' <summary>
     ''' Uses the same 6 pixel corner grip test as the other buttons.

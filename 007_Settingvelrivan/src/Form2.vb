@@ -16,11 +16,17 @@ Partial Public Class Form2
     Dim modVELRIVAN As Boolean
     Dim lines() As String
 
+    Public Sub New()
+        ' Load asks lines(196) at once, so the language file is read first, as Form1 reads it.
+        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' Answering No only skips saving. The form still closes either way, because e.Cancel is never
     ''' set.
     ''' </summary>
-    Private Sub Form2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim response As MsgBoxResult
         ' Form texts come from lines by fixed index. This form reads indexes 195 to 210, so lines
         ' must already hold at least 211 entries.
@@ -40,7 +46,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim response As MsgBoxResult
 
         response = MsgBox(lines(196), MsgBoxStyle.YesNo)
@@ -518,7 +524,7 @@ Partial Public Class Form2
 
                 ' Registry value names are case-insensitive, so this writes the same "color
                 ' button" value that Load reads.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "Color button", dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
                 ' Clearing the saved path makes Load skip the button image on the next open, in
                 ' step with the image removed above.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", "")

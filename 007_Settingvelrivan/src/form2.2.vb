@@ -14,7 +14,7 @@ Partial Public Class Form2
     ''' Background colour: applies the picked colour to Panel1 and saves it, replacing any saved
     ''' picture.
     ''' </summary>
-    Private Sub men1()
+    Private Sub displayMenu1()
         Try
             Dim ofDlg As New ColorDialog
             If ofDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -41,7 +41,7 @@ Partial Public Class Form2
     ''' Background picture: saves the chosen file and a display mode picked by the Yes/No answer,
     ''' then shows the picture on Panel1.
     ''' </summary>
-    Private Sub men2()
+    Private Sub displayMenu2()
         Try
             Dim ofDlg As New OpenFileDialog
             ' lines(208) gives the label text. The part after the bar is the pattern list,
@@ -77,7 +77,7 @@ Partial Public Class Form2
     ''' <summary>
     ''' Text colour: applies one colour to both preview labels and saves it.
     ''' </summary>
-    Private Sub men3()
+    Private Sub displayMenu3()
         Try
             Dim ofDlg As New ColorDialog
             If ofDlg.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -98,7 +98,7 @@ Partial Public Class Form2
         End Try
     End Sub
 
-    Private Sub form2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub form2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim isAcriveComposition As Integer = 0
         ' The call fills isAcriveComposition, and any value above zero is taken as composition
         ' being on.
@@ -118,7 +118,7 @@ Partial Public Class Form2
     ''' <summary>
     ''' Left button drags the form and right button opens its system menu.
     ''' </summary>
-    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' YOU CAN MOVE FORM CLICK LEFT on the form
         If e.Button = Windows.Forms.MouseButtons.Left And Not Me.WindowState = FormWindowState.Maximized Then
             ' WinForms captures the mouse on MouseDown. That capture is released first so the move

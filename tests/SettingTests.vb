@@ -1,0 +1,177 @@
+Public Class SettingTests
+    Private Function Started() As Setting_velrivan.Form1
+        Dim f As New Setting_velrivan.Form1
+        Answering(Sub() f.Show())
+        Return f
+    End Function
+
+    Private Sub Click(control As Control)
+        Raise(control, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Pumps messages until done holds or three seconds pass.</summary>
+    Private Function Until(done As Func(Of Boolean)) As Boolean
+        Dim stopAt = Now.AddSeconds(3)
+        While Not done() AndAlso Now < stopAt
+            Pump(20)
+        End While
+        Return done()
+    End Function
+
+    Private Sub StoredSizes()
+        Stored("form\size", "NormX", "350")
+        Stored("form\size", "NormY", "400")
+        Stored("form\size", "fullX", "700")
+        Stored("form\size", "fullY", "400")
+    End Sub
+
+    <Fact>
+    Public Sub LoadShowsTheStoredSettingsAndTheVersions()
+        Fresh()
+        StoredSizes()
+        Stored("form", "form top most", 1)
+        ' A missing speed would stop the load at the animation mode, as it does on Windows.
+        Stored("form", "animation speed", 5)
+        Stored("other", "ver con", "5.0.0.0")
+        Dim l = Lines("en.lng")
+        Using f = Started()
+            Assert.True(f.CheckBox2.Checked)
+            Assert.False(f.CheckBox3.Checked)
+            Assert.Equal(350D, f.NumericUpDown4.Value)
+            Assert.Equal(700D, f.NumericUpDown6.Value)
+            Assert.Equal(l(105), f.Button1.Text)
+            Dim versions = f.DataGridView1.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CStr(r.Cells(0).Value), Function(r) r.Cells(1).Value)
+            Assert.Equal("5.0.0.0", versions("Converter"))
+            Assert.Contains("en", f.ComboBox1.Items.Cast(Of String))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACheckBoxAndARadioButtonWriteTheirValues()
+        Fresh()
+        Using f = Started()
+            f.CheckBox10.Checked = True
+            Assert.Equal(1, Value("lite", "lite"))
+            f.CheckBox10.Checked = False
+            Assert.Equal(0, Value("lite", "lite"))
+            f.RadioButton5.Checked = True
+            Assert.Equal(1, Value("Context Menu", "velrivan.ContextMenu"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheHotkeysAreSaved()
+        Fresh()
+        Using f = Started()
+            f.TextBox5.Text = "j"
+            f.TextBox7.Text = "m"
+            Click(f.Button15)
+            Assert.Equal("j", Value("hotkeys", "Journal"))
+            Assert.Equal("m", Value("hotkeys", "Menu"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PickingALanguageStoresItAndRecaptions()
+        Fresh()
+        Using f = Started()
+            Answering(Sub() f.ComboBox1.SelectedItem = "ru")
+            Assert.Equal("ru.lng", Value("Language", "Language"))
+            Assert.Equal(Lines("ru.lng")(105), f.Button1.Text)
+            Assert.True(f.Panel3.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ASectionSlidesOpenAndTheBackPictureClosesIt()
+        Fresh()
+        Using f = Started()
+            Click(f.Label1)
+            Assert.True(Until(Function() f.Panel2.Visible))
+            Assert.True(f.PictureBox1.Visible)
+            Click(f.PictureBox1)
+            Assert.True(Until(Function() Not f.Panel2.Visible))
+            Assert.InRange(f.Label1.Left, 33, 37)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheErrorIndicatorOpensTheErrorLog()
+        Fresh()
+        Using f = Started()
+            Assert.True(f.PictureBox3.Visible)
+            Click(f.PictureBox3)
+            Assert.True(Setting_velrivan.My.MyProject.Forms.errorForm.Visible)
+            Setting_velrivan.My.MyProject.Forms.errorForm.Hide()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnExportedThemeInstallsBackThroughFileThemes()
+        Fresh()
+        StoredSizes()
+        Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "layout")
+        IO.Directory.CreateDirectory(layout)
+        IO.File.WriteAllText(IO.Path.Combine(layout, "buttonPoz"), "11" & vbLf & "12")
+        IO.File.WriteAllText(IO.Path.Combine(layout, "buttonSize"), "13" & vbLf & "14")
+        Stored("form", "path folder setting PL", layout)
+        Stored("form", "button font name", "Arial")
+        Stored("form", "color button", -16776961)
+        ' The installer stores these as numbers, so an exported theme carries all four.
+        Stored("form", "Color display", -65536)
+        Stored("Context Menu", "color", -256)
+        Stored("Context Menu", "fore color", -16777216)
+        Stored("setting", "glow", "Blue")
+        Stored("form", "style button", 1)
+        Stored("form", "animation speed opacity", "0.05")
+        For Each image In {"path image button", "path images", "image form"}
+            Stored("form", image, "")
+        Next
+        Using f = Started()
+            Answering(Sub() Click(f.Button16), DialogResult.Cancel)
+        End Using
+        Dim theme = "/windows/temp/madly.velrivan"
+        Using p = IO.Packaging.Package.Open(theme, IO.FileMode.Open)
+            Dim main = New IO.StreamReader(p.GetPart(New Uri("/main", UriKind.Relative)).GetStream()).ReadToEnd().Split({vbCrLf, vbLf}, StringSplitOptions.None)
+            Assert.Equal(30, main.Length)
+            Assert.Equal({"700", "400", "350", "400"}, main.Take(4).ToArray())
+            Assert.Equal("Arial", main(6))
+            Assert.Equal("-16776961", main(10))
+            Assert.Equal("Blue", main(21))
+            Assert.True(p.PartExists(New Uri("/buttonPoz", UriKind.Relative)))
+        End Using
+        Fresh()
+        Assert.Equal(0, RunToEnd("File themes velrivan.exe", theme))
+        Assert.Equal("700", Value("form\size", "fullX"))
+        Assert.Equal("Arial", Value("form", "button font name"))
+        Assert.Equal(-16776961, Value("form", "color button"))
+        Assert.Equal("Blue", Value("setting", "glow"))
+        Assert.Equal("0.05", Value("form", "animation speed opacity"))
+        Assert.Equal("13" & vbLf & "14", IO.File.ReadAllText(IO.Path.Combine(CStr(Value("form", "path folder setting PL")), "buttonSize")))
+    End Sub
+
+    <Fact>
+    Public Sub TheEditorsLayoutIsSavedAndTheCalculatorReadsItBack()
+        Fresh()
+        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
+        Answering(Sub() editor.Show(), DialogResult.No)
+        Dim key = editor.Button2
+        Raise(key, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, key.Width - 2, key.Height - 2, 0))
+        Raise(key, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 1, 120, 40, 0))
+        Assert.Equal(New Size(120, 40), key.Size)
+        ' Moving a key is Windows' own move loop (the user32 stand-in does nothing): its result is set here.
+        editor.Button3.Location = New Point(50, 60)
+        Answering(Sub() editor.Close(), DialogResult.Yes)
+        Dim folder = CStr(Value("form", "path folder setting PL"))
+        For Each name In {"buttonPoz", "buttonSize", "displaylocation", "displaySize"}
+            Assert.True(IO.File.Exists(IO.Path.Combine(folder, name)), name)
+        Next
+        Stored("Context Menu", "color", "")
+        Stored("Context Menu", "fore color", "")
+        Using calc As New Calc.Form1
+            Answering(Sub() calc.Show())
+            Assert.Equal(New Point(50, 60), calc.Button3.Location)
+            Assert.Equal(New Size(120, 40), calc.Button2.Size)
+        End Using
+    End Sub
+End Class
