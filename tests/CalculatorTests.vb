@@ -1,10 +1,4 @@
 Public Class CalculatorTests
-    Private Function Started() As Calc.Form1
-        Dim f As New Calc.Form1
-        Answering(Sub() f.Show())
-        Return f
-    End Function
-
     ''' <summary>Presses the keys one after another as the user clicks them.</summary>
     Private Sub Press(ParamArray keys As Button())
         For Each k In keys
@@ -17,7 +11,7 @@ Public Class CalculatorTests
         Fresh()
         Dim journal = Calc.My.MyProject.Forms.Form3.RichTextBox1
         journal.Text = ""
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Press(f.Button1, f.Button2, f.Button14, f.Button8, f.Button21)
             Assert.Equal("19", f.displayText.Text)
             Assert.EndsWith("=19", f.Label1.Text)
@@ -28,7 +22,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub OperatorsChainLeftToRightAndTheTapeRestartsFromAResult()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Press(f.Button2, f.Button14, f.Button3, f.Button16, f.Button4, f.Button21)
             Assert.Equal("20", f.displayText.Text)
             Press(f.Button15, f.Button5, f.Button21)
@@ -40,7 +34,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub PowerPercentAndDivisionByZero()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Press(f.Button2, f.Button20, f.Button1, f.Button11, f.Button21)
             Assert.Equal("1024", f.displayText.Text)
             Press(f.Button18, f.Button2, f.Button11, f.Button11, f.Button19, f.Button5, f.Button11, f.Button21)
@@ -53,7 +47,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub TypedKeysReachTheirButtons()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             For Each c In "7*8."
                 Raise(f, "OnKeyPress", New KeyPressEventArgs(c))
             Next
@@ -66,7 +60,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub BackspaceSignAndClearEditTheEntry()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Press(f.Button1, f.Button2, f.Button3, f.Button26)
             Assert.Equal("12", f.displayText.Text)
             Press(f.Button13)
@@ -81,7 +75,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub MemoryStoresAddsToItselfAndClears()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Press(f.Button3, f.Button37, f.Button18, f.Button42)
             Assert.Equal("6", f.displayText.Text)
             Press(f.Button47)
@@ -96,7 +90,7 @@ Public Class CalculatorTests
         Stored("form\size", "NormY", "380")
         Stored("form\size", "fullX", "650")
         Stored("form", "animation setting", 2)
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Assert.Equal(340, f.Width)
             Press(f.Button28)
             Pump(300)
@@ -112,7 +106,7 @@ Public Class CalculatorTests
         Fresh()
         Stored("form", "Color display", Color.Red.ToArgb())
         Stored("form", "display2", 0)
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Assert.Equal(Color.Red.ToArgb(), f.Panel1.BackColor.ToArgb())
             Assert.False(f.Label1.Visible)
             Assert.Equal(f.Panel1.Height, f.displayText.Height)
@@ -125,7 +119,7 @@ Public Class CalculatorTests
         Stored("form", "form Notify Icon", 1)
         Stored("Context Menu", "color", "")
         Stored("Context Menu", "fore color", "")
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             f.Close()
             Assert.False(f.IsDisposed)
             Assert.False(f.Visible)
@@ -138,7 +132,7 @@ Public Class CalculatorTests
     <Fact>
     Public Sub AnUnregisteredUserIsSentToPrimaryWindow()
         Fresh(reg:="0")
-        Using f = Started()
+        Using f = Shown(Of Calc.Form1)()
             Assert.True(Appeared("primary window.exe"))
         End Using
     End Sub

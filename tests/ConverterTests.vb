@@ -1,10 +1,4 @@
 Public Class ConverterTests
-    Private Function Started() As converter.Form5
-        Dim f As New converter.Form5
-        Answering(Sub() f.Show())
-        Return f
-    End Function
-
     Private Function Converted(f As converter.Form5, category As Integer, number As String, unitFrom As Integer, unitTo As Integer) As String
         f.ComboBox1.SelectedIndex = category
         f.TextBox1.Text = number
@@ -24,7 +18,7 @@ Public Class ConverterTests
     Public Sub ConvertsBetweenTheUnitsOfEachCategory(category As Integer, number As String, unitFrom As Integer, unitTo As Integer, expected As String)
         Fresh()
         Stored("converter", "Round", "0")
-        Using f = Started()
+        Using f = Shown(Of converter.Form5)()
             Assert.True(f.RadioButton4.Checked)
             Assert.Equal(expected, Converted(f, category, number, unitFrom, unitTo))
         End Using
@@ -34,7 +28,7 @@ Public Class ConverterTests
     Public Sub TheStoredRoundingIsAppliedAndAChoiceReconvertsAtOnce()
         Fresh()
         Stored("converter", "Round", "4")
-        Using f = Started()
+        Using f = Shown(Of converter.Form5)()
             Assert.True(f.RadioButton1.Checked)
             Assert.Equal("0.0833", Converted(f, 0, "1", 1, 2))
             f.RadioButton4.Checked = True
@@ -46,7 +40,7 @@ Public Class ConverterTests
     <Fact>
     Public Sub OnlyDigitsBackspaceAndTheDecimalSeparatorGetIn()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of converter.Form5)()
             Dim letIn = Function(c As Char)
                             Dim e As New KeyPressEventArgs(c)
                             Raise(f.TextBox1, "OnKeyPress", e)
@@ -65,7 +59,7 @@ Public Class ConverterTests
         Fresh()
         Stored("converter", "top most", 1)
         Stored("converter", "no panel r", 1)
-        Using f = Started()
+        Using f = Shown(Of converter.Form5)()
             Assert.True(f.TopMost)
             Assert.False(f.Panel1.Visible)
             Assert.NotNull(Value("other", "ver con"))

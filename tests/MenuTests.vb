@@ -1,17 +1,11 @@
 Public Class MenuTests
-    Private Function Started() As menu.Form1
-        Dim f As New menu.Form1
-        Answering(Sub() f.Show())
-        Return f
-    End Function
-
     <Fact>
     Public Sub StartLoadsTheIconsTooltipsAndTopMostSetting()
         Fresh()
         Stored("menu", "ToolTip", 1)
         Stored("menu", "top most", 0)
         Dim l = Lines("en.lng")
-        Using f = Started()
+        Using f = Shown(Of menu.Form1)()
             Dim icons = {f.PictureBox1, f.PictureBox2, f.PictureBox3, f.PictureBox4, f.PictureBox5, f.PictureBox6, f.PictureBox7}
             Assert.All(icons, Sub(p) Assert.NotNull(p.Image))
             Assert.Equal({l(94), l(95), l(96), l(97), l(98), l(99), l(215)}, icons.Select(Function(p) f.ToolTip1.GetToolTip(p)).ToArray())
@@ -24,7 +18,7 @@ Public Class MenuTests
     Public Sub TopMostOneKeepsTheBarOnTopAndNoToolTipSettingLeavesNoTooltips()
         Fresh()
         Stored("menu", "top most", 1)
-        Using f = Started()
+        Using f = Shown(Of menu.Form1)()
             Assert.True(f.TopMost)
             Assert.Equal("", f.ToolTip1.GetToolTip(f.PictureBox1))
         End Using
@@ -33,7 +27,7 @@ Public Class MenuTests
     <Fact>
     Public Sub HoverLiftsAnIconAndLeavingLowersIt()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of menu.Form1)()
             Raise(f.PictureBox4, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
             Assert.Equal(10, f.PictureBox4.Top)
             Raise(f.PictureBox4, "OnMouseLeave", EventArgs.Empty)
@@ -44,7 +38,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ClickingAnIconStartsItsProgramFromTheSuitesFolder()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of menu.Form1)()
             Raise(f.PictureBox2, "OnClick", EventArgs.Empty)
             Assert.True(Appeared("converter.exe"))
         End Using
@@ -53,7 +47,7 @@ Public Class MenuTests
     <Fact>
     Public Sub AProgramThatIsNotThereShowsTheLaunchFailure()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of menu.Form1)()
             Dim said = Answering(Sub() Raise(f.PictureBox3, "OnClick", EventArgs.Empty))
             Assert.NotEqual("", said.Trim())
         End Using
@@ -62,8 +56,7 @@ Public Class MenuTests
     <Fact>
     Public Sub AnUnregisteredUserIsSentToPrimaryWindowAndTheBarCloses()
         Fresh(reg:=Nothing)
-        Dim f As New menu.Form1
-        Answering(Sub() f.Show())
+        Dim f = Shown(Of menu.Form1)()
         Assert.True(Appeared("primary window.exe"))
         Assert.True(f.IsDisposed)
     End Sub

@@ -1,9 +1,7 @@
 Public Class PrimaryWindowTests
     Private Function Started(language As String) As primary_window.Form1
         Fresh(language, Nothing)
-        Dim f As New primary_window.Form1
-        Answering(Sub() f.Show())
-        Return f
+        Return Shown(Of primary_window.Form1)()
     End Function
 
     <Fact>

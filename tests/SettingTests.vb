@@ -1,10 +1,4 @@
 Public Class SettingTests
-    Private Function Started() As Setting_velrivan.Form1
-        Dim f As New Setting_velrivan.Form1
-        Answering(Sub() f.Show())
-        Return f
-    End Function
-
     Private Sub Click(control As Control)
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub
@@ -34,7 +28,7 @@ Public Class SettingTests
         Stored("form", "animation speed", 5)
         Stored("other", "ver con", "5.0.0.0")
         Dim l = Lines("en.lng")
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             Assert.True(f.CheckBox2.Checked)
             Assert.False(f.CheckBox3.Checked)
             Assert.Equal(350D, f.NumericUpDown4.Value)
@@ -49,7 +43,7 @@ Public Class SettingTests
     <Fact>
     Public Sub ACheckBoxAndARadioButtonWriteTheirValues()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             f.CheckBox10.Checked = True
             Assert.Equal(1, Value("lite", "lite"))
             f.CheckBox10.Checked = False
@@ -62,7 +56,7 @@ Public Class SettingTests
     <Fact>
     Public Sub TheHotkeysAreSaved()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             f.TextBox5.Text = "j"
             f.TextBox7.Text = "m"
             Click(f.Button15)
@@ -74,7 +68,7 @@ Public Class SettingTests
     <Fact>
     Public Sub PickingALanguageStoresItAndRecaptions()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             Answering(Sub() f.ComboBox1.SelectedItem = "ru")
             Assert.Equal("ru.lng", Value("Language", "Language"))
             Assert.Equal(Lines("ru.lng")(105), f.Button1.Text)
@@ -85,7 +79,7 @@ Public Class SettingTests
     <Fact>
     Public Sub ASectionSlidesOpenAndTheBackPictureClosesIt()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             Click(f.Label1)
             Assert.True(Until(Function() f.Panel2.Visible))
             Assert.True(f.PictureBox1.Visible)
@@ -98,7 +92,7 @@ Public Class SettingTests
     <Fact>
     Public Sub TheErrorIndicatorOpensTheErrorLog()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             Assert.True(f.PictureBox3.Visible)
             Click(f.PictureBox3)
             Assert.True(Setting_velrivan.My.MyProject.Forms.errorForm.Visible)
@@ -127,7 +121,7 @@ Public Class SettingTests
         For Each image In {"path image button", "path images", "image form"}
             Stored("form", image, "")
         Next
-        Using f = Started()
+        Using f = Shown(Of Setting_velrivan.Form1)()
             Answering(Sub() Click(f.Button16), DialogResult.Cancel)
         End Using
         Dim theme = "/windows/temp/madly.velrivan"

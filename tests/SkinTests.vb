@@ -1,14 +1,8 @@
 Public Class SkinTests
-    Private Function Started() As velrivan_skin.Form1
-        Dim f As New velrivan_skin.Form1
-        Answering(Sub() f.Show())
-        Return f
-    End Function
-
     <Fact>
     Public Sub StartLoadsTheFlagsAndRecordsTheVersion()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of velrivan_skin.Form1)()
             Assert.NotNull(f.PictureBox1.Image)
             Assert.NotNull(f.PictureBox2.Image)
             Assert.NotNull(Value("other", "ver skin"))
@@ -18,7 +12,7 @@ Public Class SkinTests
     <Fact>
     Public Sub ResizingKeepsTheFlagsThirtyPixelsApartFromTheRightEdge()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of velrivan_skin.Form1)()
             f.Width = 900
             f.Width = 721
             ' The designer's 60-pixel flags give 631 and 541; Mono's font scaling may widen them.
@@ -31,7 +25,7 @@ Public Class SkinTests
     <Fact>
     Public Sub HoverDropsAFlagAndLeavingLiftsIt()
         Fresh()
-        Using f = Started()
+        Using f = Shown(Of velrivan_skin.Form1)()
             Raise(f.PictureBox1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
             Assert.Equal(20, f.PictureBox1.Top)
             Raise(f.PictureBox1, "OnMouseLeave", EventArgs.Empty)
@@ -42,8 +36,7 @@ Public Class SkinTests
     <Fact>
     Public Sub AnUnregisteredUserIsSentToPrimaryWindowAndTheWindowCloses()
         Fresh(reg:="0")
-        Dim f As New velrivan_skin.Form1
-        Answering(Sub() f.Show())
+        Dim f = Shown(Of velrivan_skin.Form1)()
         Assert.True(Appeared("primary window.exe"))
         Assert.True(f.IsDisposed)
     End Sub

@@ -22,6 +22,13 @@ Public Module Suite
         End Using
     End Sub
 
+    ''' <summary>A new window of T, shown as the program shows it, its message boxes answered.</summary>
+    Public Function Shown(Of T As {Form, New})() As T
+        Dim f As New T
+        Answering(Sub() f.Show())
+        Return f
+    End Function
+
     Public Function Value(path As String, name As String) As Object
         Return Registry.GetValue(Key & "\" & path, name, Nothing)
     End Function

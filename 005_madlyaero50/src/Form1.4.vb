@@ -165,60 +165,43 @@ Partial Public Class Form1
         Return New Button() {Button1, Button2, Button3, Button4, Button5, Button6, Button7, Button8, Button9, Button10, Button11, Button12, Button13, Button14, Button15, Button16, Button17, Button18, Button19, Button20, Button21, Button22, Button23, Button24, Button25, Button26, Button27, Button28, Button29, Button30, Button31, Button32, Button33, Button34, Button35, Button36, Button37, Button38, Button39, Button40, Button41, Button42, Button43, Button44, Button45, Button46, Button47, Button48, Button49, Button50, Button51, Button52}
     End Function
 
-    ''' <summary>Every key takes Button1's colour.</summary>
-    Private Sub button_color()
+    ''' <summary>Applies change to every key; a failure is logged to Form2 with its tag.</summary>
+    Private Sub everyKey(ByVal change As Action(Of Button), ByVal tag As String)
         Try
             For Each b In buttons()
-                b.BackColor = Button1.BackColor
+                change(b)
             Next
         Catch ex As Exception
-            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-43)"
+            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & tag
         End Try
+    End Sub
+
+    ''' <summary>Every key takes Button1's colour.</summary>
+    Private Sub button_color()
+        everyKey(Sub(b) b.BackColor = Button1.BackColor, "(error-43)")
     End Sub
 
     ''' <summary>Every key takes Button1's text colour.</summary>
     Private Sub forceColor()
-        Try
-            For Each b In buttons()
-                b.ForeColor = Button1.ForeColor
-            Next
-        Catch ex As Exception
-            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-40)"
-        End Try
+        everyKey(Sub(b) b.ForeColor = Button1.ForeColor, "(error-40)")
     End Sub
 
     ''' <summary>Every key is drawn flat until hovered.</summary>
     Private Sub style_button()
-        Try
-            For Each b In buttons()
-                b.FlatStyle = Windows.Forms.FlatStyle.Popup
-            Next
-        Catch ex As Exception
-            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-45)"
-        End Try
+        everyKey(Sub(b) b.FlatStyle = Windows.Forms.FlatStyle.Popup, "(error-45)")
     End Sub
 
     ''' <summary>Every key takes Button1's picture and is drawn flat until hovered.</summary>
     Private Sub ImageButton_load()
-        Try
-            For Each b In buttons()
-                b.BackgroundImage = Button1.BackgroundImage
-                b.FlatStyle = Windows.Forms.FlatStyle.Popup
-            Next
-        Catch ex As Exception
-            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-37)"
-        End Try
+        everyKey(Sub(b)
+                     b.BackgroundImage = Button1.BackgroundImage
+                     b.FlatStyle = Windows.Forms.FlatStyle.Popup
+                 End Sub, "(error-37)")
     End Sub
 
     ''' <summary>Key pictures are stretched over the keys.</summary>
     Private Sub buttonImageS()
-        Try
-            For Each b In buttons()
-                b.BackgroundImageLayout = ImageLayout.Stretch
-            Next
-        Catch ex As Exception
-            Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-41)"
-        End Try
+        everyKey(Sub(b) b.BackgroundImageLayout = ImageLayout.Stretch, "(error-41)")
     End Sub
 
     ''' <summary>The display's picture is stretched over the display.</summary>

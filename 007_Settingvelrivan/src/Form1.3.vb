@@ -491,18 +491,14 @@ Partial Public Class Form1
         errorForm.Show()
     End Sub
 
-    ''' <summary>The context menu's colours, stored like the display colour: ARGB in a DWord.</summary>
-    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click
+    ''' <summary>
+    ''' The context menu's colours, Button18 its background and Button22 its text, stored like the
+    ''' display colour: ARGB in a DWord.
+    ''' </summary>
+    Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button22.Click
         Dim cd2 As New ColorDialog
         If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
-        End If
-    End Sub
-
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button22.Click
-        Dim cd2 As New ColorDialog
-        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", If(sender Is Button18, "color", "fore color"), cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
         End If
     End Sub
 
