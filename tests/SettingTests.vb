@@ -90,6 +90,20 @@ Public Class SettingTests
     End Sub
 
     <Fact>
+    Public Sub ALeftPressOnTheWindowOrAnEditorKeyGoesOn()
+        Fresh()
+        Dim press As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+        Using f = Shown(Of Setting_velrivan.Form1)()
+            Raise(f, "OnMouseDown", press)
+        End Using
+        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
+        Answering(Sub() editor.Show(), DialogResult.No)
+        Raise(editor.Button2, "OnMouseMove", press)
+        Raise(editor, "OnMouseDown", press)
+        Answering(Sub() editor.Close(), DialogResult.No)
+    End Sub
+
+    <Fact>
     Public Sub TheErrorIndicatorOpensTheErrorLog()
         Fresh()
         Using f = Shown(Of Setting_velrivan.Form1)()

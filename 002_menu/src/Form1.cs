@@ -66,7 +66,7 @@ namespace menu {
         public static extern int DwmExtendFrameIntoClientArea(IntPtr hWnd, ref Rectangle pMarinset);
 
         [DllImport("user32", CallingConvention = CallingConvention.StdCall, CharSet = System.Runtime.InteropServices.CharSet.Ansi, EntryPoint = "SendMessageA", ExactSpelling = true, PreserveSig = true, SetLastError = true)]
-        public static extern int SendMessage(int hwnd, int wMsg, int wParam, ref object lParam);
+        public static extern int SendMessage(int hwnd, int wMsg, int wParam, ref int lParam);
 
         [DllImport("user32", CallingConvention = CallingConvention.StdCall, CharSet = System.Runtime.InteropServices.CharSet.Ansi, EntryPoint = "ReleaseCapture", ExactSpelling = true, PreserveSig = true, SetLastError = true)]
         public static extern void ReleaseCapture();
@@ -569,7 +569,7 @@ namespace menu {
         }
 
         private void Form1_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e) {
-            object lParam;
+            int lParam;
             // Non-short-circuit & is used here. Both tests are cheap, so the result is the same as
             // with &&. The drag applies only to the left button on a window that is not maximized.
             if (e.Button == System.Windows.Forms.MouseButtons.Left & (WindowState != System.Windows.Forms.FormWindowState.Maximized)) {

@@ -14,7 +14,7 @@ Partial Public Class Form2
     ''' ANSI SendMessage from user32. Here it only sends WM_NCLBUTTONDOWN to a button's window
     ''' handle.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Int32, ByVal wMsg As Int32, ByVal wParam As Int32, ByRef lParam As Object) As Int32
+    Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Int32, ByVal wMsg As Int32, ByVal wParam As Int32, ByRef lParam As Int32) As Int32
     ''' <summary>
     ''' Releases mouse capture from the window in the current thread that holds it.
     ''' </summary>
