@@ -73,13 +73,13 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
-    Public Sub MemoryStoresAddsToItselfAndClears()
+    Public Sub MemoryPlusAndMinusTakeTheDisplay()
         Fresh()
         Using f = Shown(Of Calc.Form1)()
-            Press(f.Button3, f.Button37, f.Button18, f.Button42)
-            Assert.Equal("6", f.displayText.Text)
-            Press(f.Button47)
-            Assert.Equal("0", f.displayText.Text)
+            Press(f.Button8, f.Button37, f.Button4, f.Button42)
+            Assert.Equal("11", f.displayText.Text)
+            Press(f.Button4, f.Button47)
+            Assert.Equal("7", f.displayText.Text)
         End Using
     End Sub
 
@@ -114,7 +114,7 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
-    Public Sub ClosingHidesToTheTrayWhenTheNotifyIconIsOn()
+    Public Sub ClosingHidesToTheTrayAndItsMenuRestores()
         Fresh()
         Stored("form", "form Notify Icon", 1)
         Stored("Context Menu", "color", "")
@@ -124,8 +124,10 @@ Public Class CalculatorTests
             Assert.False(f.IsDisposed)
             Assert.False(f.Visible)
             Assert.True(f.NotifyIcon1.Visible)
+            f.NotifyIcon1.ContextMenuStrip.Items(0).PerformClick()
+            Assert.True(f.Visible)
+            Assert.False(f.NotifyIcon1.Visible)
             Stored("form", "form Notify Icon", 0)
-            f.NotifyIcon1.Visible = False
         End Using
     End Sub
 

@@ -393,16 +393,16 @@ Partial Public Class Form1
     '  Memory add
     Private Sub Button42_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button42.Click
         If memoryVariable <> 0 Then
-            ' Adds the memory to itself, so 3 becomes 6. The display is not used.
-            memoryVariable += memoryVariable
+            ' Adds the number on the display to the memory.
+            memoryVariable += displayText.Text
         End If
         sign_Indicator = 1
         displayText.Text = memoryVariable
     End Sub
     Private Sub Button47_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button47.Click
         If memoryVariable <> 0 Then
-            ' Subtracting the value from itself always leaves 0.
-            memoryVariable -= memoryVariable
+            ' Subtracts the number on the display from the memory.
+            memoryVariable -= displayText.Text
         End If
         sign_Indicator = 1
         displayText.Text = memoryVariable

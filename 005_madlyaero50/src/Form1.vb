@@ -163,7 +163,7 @@ Partial Public Class Form1
         WindowState = FormWindowState.Normal
         ShowInTaskbar = True
         Me.Show()
-        Me.Visible = False
+        NotifyIcon1.Visible = False
     End Sub
 
     Private Sub men2()
