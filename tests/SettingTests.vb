@@ -73,6 +73,8 @@ Public Class SettingTests
             Assert.Equal("ru.lng", Value("Language", "Language"))
             Assert.Equal(Lines("ru.lng")(105), f.Button1.Text)
             Assert.True(f.Panel3.Visible)
+            ' The versions table is filled again, once: eleven programs.
+            Assert.Equal(11, f.DataGridView1.Rows.Count)
         End Using
     End Sub
 
@@ -80,12 +82,13 @@ Public Class SettingTests
     Public Sub ASectionSlidesOpenAndTheBackPictureClosesIt()
         Fresh()
         Using f = Shown(Of Setting_velrivan.Form1)()
-            Click(f.Label1)
-            Assert.True(Until(Function() f.Panel2.Visible))
+            Dim places = {f.Label1.Location, f.Label2.Location, f.Label3.Location}
+            Click(f.Label3)
+            Assert.True(Until(Function() f.Panel4.Visible))
             Assert.True(f.PictureBox1.Visible)
             Click(f.PictureBox1)
-            Assert.True(Until(Function() Not f.Panel2.Visible))
-            Assert.InRange(f.Label1.Left, 33, 37)
+            Assert.True(Until(Function() Not f.Panel4.Visible))
+            Assert.Equal(places, {f.Label1.Location, f.Label2.Location, f.Label3.Location})
         End Using
     End Sub
 
@@ -100,6 +103,40 @@ Public Class SettingTests
         Answering(Sub() editor.Show(), DialogResult.No)
         Raise(editor.Button2, "OnMouseMove", press)
         Raise(editor, "OnMouseDown", press)
+        Answering(Sub() editor.Close(), DialogResult.No)
+    End Sub
+
+    <Fact>
+    Public Sub ThePickedGlowIsStoredUnderANameTheAboutBoxReads()
+        Fresh()
+        ' A colour picked in the dialog comes back by its value (here Lime's), not by a name.
+        Dim picked = Color.FromArgb(255, 0, 255, 0)
+        Dim pick As New Timer With {.Interval = 50}
+        AddHandler pick.Tick, Sub()
+                                  For Each d In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Name = "DialogForm").ToArray()
+                                      CType(d.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(d), ColorDialog).Color = picked
+                                      d.DialogResult = DialogResult.OK
+                                  Next
+                              End Sub
+        Using f = Shown(Of Setting_velrivan.Form1)()
+            pick.Start()
+            Click(f.Button23)
+            pick.Stop()
+        End Using
+        Assert.Equal(picked.ToArgb(), Color.FromName(CStr(Value("setting", "glow"))).ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub TheKeyFontItemSetsTheMainKeysFont()
+        Fresh()
+        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
+        Answering(Sub() editor.Show(), DialogResult.No)
+        Dim log = Setting_velrivan.My.MyProject.Forms.errorForm.RichTextBox1
+        log.Text = ""
+        Dim item = editor.ContextMenuStrip1.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Key font")
+        Answering(Sub() item.PerformClick())
+        Assert.Equal(CStr(Value("form", "button font name")), editor.Button2.Font.Name)
+        Assert.DoesNotContain("error - 29", log.Text)
         Answering(Sub() editor.Close(), DialogResult.No)
     End Sub
 

@@ -161,6 +161,8 @@ Partial Public Class Form1
             errorForm.RichTextBox1.Text &= vbCrLf & ex.Message & "(error- 6)"
         End Try
         Try
+            ' Cleared first, as ComboBox1 is, so that a repeated call lists every program once.
+            DataGridView1.Rows.Clear()
             DataGridView1.Rows.Add("Madly calculator aero", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver", Nothing))
             DataGridView1.Rows.Add("Madly easy math", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver mem", Nothing))
             DataGridView1.Rows.Add("Menu", My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver menu", Nothing))

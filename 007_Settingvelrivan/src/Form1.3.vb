@@ -502,11 +502,18 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>The about box's glow colour, stored by name, as the about box reads it.</summary>
+    ''' <summary>
+    ''' The about box's glow colour, stored by name, as the about box reads it with Color.FromName:
+    ''' the name of the known colour with the picked value, where there is one.
+    ''' </summary>
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
         Dim cd2 As New ColorDialog
         If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", cd2.Color.Name)
+            Dim glow As Color = cd2.Color
+            For Each k As KnownColor In [Enum].GetValues(GetType(KnownColor))
+                If Not Color.FromKnownColor(k).IsSystemColor AndAlso Color.FromKnownColor(k).ToArgb() = cd2.Color.ToArgb() Then glow = Color.FromKnownColor(k)
+            Next
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", glow.Name)
         End If
     End Sub
 

@@ -16,12 +16,6 @@ Partial Public Class Form2
     Dim modVELRIVAN As Boolean
     Dim lines() As String
 
-    Public Sub New()
-        ' Load asks lines(196) at once, so the language file is read first, as Form1 reads it.
-        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
-        InitializeComponent()
-    End Sub
-
     ''' <summary>
     ''' Answering No only skips saving. The form still closes either way, because e.Cancel is never
     ''' set.
@@ -48,6 +42,9 @@ Partial Public Class Form2
 
     Private Sub Form2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim response As MsgBoxResult
+        ' The language file is read when the editor opens, not when the form is created (Form1's size
+        ' boxes create it earlier), so a language picked in between shows.
+        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
 
         response = MsgBox(lines(196), MsgBoxStyle.YesNo)
         If response = MsgBoxResult.Yes Then
@@ -440,9 +437,10 @@ Partial Public Class Form2
 
                 'FONT:
 
-                sizeFont = sizetButton
                 font_Button = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", Nothing)
                 sizetButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
+                fontButton = font_Button
+                sizeFont = sizetButton
 
                 If fontButton.Length <> False And sizeFont.Length <> False Then
                     Button1.Font = New Font(fontButton, sizetButton, FontStyle.Regular)
