@@ -12,6 +12,14 @@ Public Class SettingTests
         Return done()
     End Function
 
+    ''' <summary>Opens the layout editor on a fresh key, as Button1 does, loading no saved layout.</summary>
+    Private Function OpenEditor() As Setting_velrivan.Form2
+        Fresh()
+        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
+        Answering(Sub() editor.Show(), DialogResult.No)
+        Return editor
+    End Function
+
     Private Sub StoredSizes()
         Stored("form\size", "NormX", "350")
         Stored("form\size", "NormY", "400")
@@ -99,8 +107,7 @@ Public Class SettingTests
         Using f = Shown(Of Setting_velrivan.Form1)()
             Raise(f, "OnMouseDown", press)
         End Using
-        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
-        Answering(Sub() editor.Show(), DialogResult.No)
+        Dim editor = OpenEditor()
         Raise(editor.Button2, "OnMouseMove", press)
         Raise(editor, "OnMouseDown", press)
         Answering(Sub() editor.Close(), DialogResult.No)
@@ -128,9 +135,7 @@ Public Class SettingTests
 
     <Fact>
     Public Sub TheKeyFontItemSetsTheMainKeysFont()
-        Fresh()
-        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
-        Answering(Sub() editor.Show(), DialogResult.No)
+        Dim editor = OpenEditor()
         Dim log = Setting_velrivan.My.MyProject.Forms.errorForm.RichTextBox1
         log.Text = ""
         Dim item = editor.ContextMenuStrip1.Items.OfType(Of ToolStripMenuItem).Single(Function(i) i.Text = "Key font")
@@ -197,9 +202,7 @@ Public Class SettingTests
 
     <Fact>
     Public Sub TheEditorsLayoutIsSavedAndTheCalculatorReadsItBack()
-        Fresh()
-        Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
-        Answering(Sub() editor.Show(), DialogResult.No)
+        Dim editor = OpenEditor()
         Dim key = editor.Button2
         Raise(key, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, key.Width - 2, key.Height - 2, 0))
         Raise(key, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 1, 120, 40, 0))
