@@ -4,9 +4,8 @@
 cd "$(dirname "$0")"
 ./build.sh || exit 1
 home=$(mktemp -d)
-mkdir -p /windows/temp && { [ -e /Windows ] || ln -s /windows /Windows; } && { [ -e /windows/Temp ] || ln -s temp /windows/Temp; }
-HOME="$home" LANG=en_US.UTF-8 MONO_IOMAP=all LD_PRELOAD="$PWD/bin/libwinpath.so" \
-  xvfb-run -a mono bin/xunit.console.exe bin/tests.dll -noappdomain -parallel none "$@" | tee "$home/out.txt"
+# run.sh sets up Mono as for every program of the suite.
+HOME="$home" LANG=en_US.UTF-8 xvfb-run -a ./run.sh xunit.console.exe tests.dll -noappdomain -parallel none "$@" | tee "$home/out.txt"
 summary=$(grep -E "Total: [0-9]+" "$home/out.txt" | tail -n 1)
 total=$(echo "$summary" | sed -E 's/.*Total: ([0-9]+).*/\1/')
 failed=$(echo "$summary" | sed -E 's/.*Failed: ([0-9]+).*/\1/')

@@ -511,7 +511,8 @@ Partial Public Class Form1
         If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
             Dim glow As Color = cd2.Color
             For Each k As KnownColor In [Enum].GetValues(GetType(KnownColor))
-                If Not Color.FromKnownColor(k).IsSystemColor AndAlso Color.FromKnownColor(k).ToArgb() = cd2.Color.ToArgb() Then glow = Color.FromKnownColor(k)
+                Dim known As Color = Color.FromKnownColor(k)
+                If Not known.IsSystemColor AndAlso known.ToArgb() = cd2.Color.ToArgb() Then glow = known
             Next
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", glow.Name)
         End If

@@ -520,8 +520,7 @@ Partial Public Class Form2
                 backImage = False
                 ImageButton_load2()
 
-                ' Registry value names are case-insensitive, so this writes the same "color
-                ' button" value that Load reads.
+                ' This writes the "color button" value that Load reads.
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
                 ' Clearing the saved path makes Load skip the button image on the next open, in
                 ' step with the image removed above.
