@@ -102,6 +102,20 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
+    Public Sub WidenedWithNoSizeStoredTheCollapseKeyStaysInside()
+        Fresh()
+        Using f = Shown(Of Calc.Form1)()
+            Press(f.Button28)
+            Dim stopAt = Now.AddSeconds(5)
+            While f.Width < 663 AndAlso Now < stopAt
+                Pump(20)
+            End While
+            Assert.Equal(663, f.Width)
+            Assert.True(f.Button52.Right <= f.ClientSize.Width, f.Button52.Right & " > " & f.ClientSize.Width)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LoadAppliesTheStoredDisplayColourAndOneLineDisplay()
         Fresh()
         Stored("form", "Color display", Color.Red.ToArgb())

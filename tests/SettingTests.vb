@@ -12,11 +12,10 @@ Public Class SettingTests
         Return done()
     End Function
 
-    ''' <summary>Opens the layout editor on a fresh key, as Button1 does, loading no saved layout.</summary>
-    Private Function OpenEditor() As Setting_velrivan.Form2
-        Fresh()
+    ''' <summary>Opens the layout editor as Button1 does, loading the saved layout if answer is Yes.</summary>
+    Private Function OpenEditor(Optional answer As DialogResult = DialogResult.No) As Setting_velrivan.Form2
         Dim editor = Setting_velrivan.My.MyProject.Forms.Form2
-        Answering(Sub() editor.Show(), DialogResult.No)
+        Answering(Sub() editor.Show(), answer)
         Return editor
     End Function
 
@@ -135,6 +134,7 @@ Public Class SettingTests
 
     <Fact>
     Public Sub TheKeyFontItemSetsTheMainKeysFont()
+        Fresh()
         Dim editor = OpenEditor()
         Dim log = Setting_velrivan.My.MyProject.Forms.errorForm.RichTextBox1
         log.Text = ""
@@ -142,6 +142,19 @@ Public Class SettingTests
         Answering(Sub() item.PerformClick())
         Assert.Equal(CStr(Value("form", "button font name")), editor.Button2.Font.Name)
         Assert.DoesNotContain("error - 29", log.Text)
+        Answering(Sub() editor.Close(), DialogResult.No)
+    End Sub
+
+    <Fact>
+    Public Sub TheStoredKeyFontIsOnTheMainKeysWhenTheEditorOpens()
+        Fresh()
+        Stored("form", "button font name", "DejaVu Serif")
+        Stored("form", "button size", "14")
+        Dim log = Setting_velrivan.My.MyProject.Forms.errorForm.RichTextBox1
+        log.Text = ""
+        Dim editor = OpenEditor(DialogResult.Yes)
+        Assert.Equal("DejaVu Serif", editor.Button2.Font.Name)
+        Assert.DoesNotContain("error - 23", log.Text)
         Answering(Sub() editor.Close(), DialogResult.No)
     End Sub
 
@@ -202,6 +215,7 @@ Public Class SettingTests
 
     <Fact>
     Public Sub TheEditorsLayoutIsSavedAndTheCalculatorReadsItBack()
+        Fresh()
         Dim editor = OpenEditor()
         Dim key = editor.Button2
         Raise(key, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, key.Width - 2, key.Height - 2, 0))

@@ -208,9 +208,10 @@ Partial Public Class Form2
                 '  change font buttons 
                 '=======================================
                 Try
-                    ' This reads the fields, not the registry. They hold a value only after being
-                    ' assigned, for example by nCon5. While they are still Nothing, .Length throws
-                    ' and error 23 is logged.
+                    ' The saved key font is read into the fields first, as nCon5 does. Without it
+                    ' .Length throws and error 23 is logged.
+                    font_Button = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", Nothing)
+                    sizetButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
                     fontButton = font_Button
                     Dim sizeFont As String = sizetButton
                     If fontButton.Length <> False And sizeFont.Length <> False Then
