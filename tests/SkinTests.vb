@@ -15,10 +15,9 @@ Public Class SkinTests
         Using f = Shown(Of velrivan_skin.Form1)()
             f.Width = 900
             f.Width = 721
-            ' The designer's 60-pixel flags give 631 and 541; Mono's font scaling may widen them.
-            Dim flag = f.PictureBox2.Width
-            Assert.Equal(721 - flag - 30, f.PictureBox2.Left)
-            Assert.Equal(721 - 2 * (flag + 30), f.PictureBox1.Left)
+            ' The designer's flags are 60 pixels wide.
+            Assert.Equal(631, f.PictureBox2.Left)
+            Assert.Equal(541, f.PictureBox1.Left)
         End Using
     End Sub
 
