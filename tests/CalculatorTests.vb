@@ -106,10 +106,7 @@ Public Class CalculatorTests
         Fresh()
         Using f = Shown(Of Calc.Form1)()
             Press(f.Button28)
-            Dim stopAt = Now.AddSeconds(5)
-            While f.Width < 663 AndAlso Now < stopAt
-                Pump(20)
-            End While
+            Until(Function() f.Width >= 663, 5)
             Assert.Equal(663, f.Width)
             Assert.True(f.Button52.Right <= f.ClientSize.Width, f.Button52.Right & " > " & f.ClientSize.Width)
         End Using

@@ -3,15 +3,6 @@ Public Class SettingTests
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub
 
-    ''' <summary>Pumps messages until done holds or three seconds pass.</summary>
-    Private Function Until(done As Func(Of Boolean)) As Boolean
-        Dim stopAt = Now.AddSeconds(3)
-        While Not done() AndAlso Now < stopAt
-            Pump(20)
-        End While
-        Return done()
-    End Function
-
     ''' <summary>Opens the layout editor as Button1 does, loading the saved layout if answer is Yes.</summary>
     Private Function OpenEditor(Optional answer As DialogResult = DialogResult.No) As Setting_velrivan.Form2
         Dim editor = Setting_velrivan.My.MyProject.Forms.Form2

@@ -37,6 +37,15 @@ Public Module Suite
         Return IO.File.ReadAllLines(Application.StartupPath & "\Language\" & language, Text.Encoding.Unicode)
     End Function
 
+    ''' <summary>Pumps messages until done holds or the given seconds pass.</summary>
+    Public Function Until(done As Func(Of Boolean), Optional seconds As Integer = 3) As Boolean
+        Dim stopAt = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < stopAt
+            Pump(20)
+        End While
+        Return done()
+    End Function
+
     ''' <summary>Calls a control's protected On… method, which raises the event to its handlers.</summary>
     Public Sub Raise(target As Object, method As String, args As EventArgs)
         Dim t As Type = target.GetType()
