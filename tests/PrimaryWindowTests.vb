@@ -17,6 +17,24 @@ Public Class PrimaryWindowTests
     End Sub
 
     <Fact>
+    Public Sub AFirstStartStoresTheCulturesLanguageOrReadsEnglish()
+        ' The C locale has no language.
+        Fresh(Nothing, Nothing)
+        Dim start As New ProcessStartInfo("mono", """" & Application.StartupPath & "/primary window.exe""") With {.UseShellExecute = False}
+        start.EnvironmentVariables("LANG") = "C"
+        Dim p = Process.Start(start)
+        Dim search As New ProcessStartInfo("xdotool", "search --name """ & Lines("en.lng")(101) & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Assert.True(Until(Function() Process.Start(search).StandardOutput.ReadToEnd() <> "", 15))
+        p.Kill()
+        Assert.Null(Value("Language", "Language"))
+        ' The tests run as en-US.
+        Using f = Started(Nothing)
+            Assert.Equal("en.lng", Value("Language", "Language"))
+            Assert.Equal(Lines("en.lng")(101), f.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PickingALanguageStoresItRecaptionsAndShowsTheCloseBox()
         Dim l = Lines("ru.lng")
         Using f = Started("en.lng")

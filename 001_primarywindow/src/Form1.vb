@@ -32,15 +32,18 @@ Public Class Form1
             Next
             ' Starts in the waiting state. It is lowered to 0 below when no network is available.
             reg = 1
-            ' The name is a culture tag such as "ru-RU". Each match below is an exact,
-            ' case-sensitive string comparison. It only writes the registry value, and nothing is
-            ' loaded until after the Try.
-            lang = My.Computer.Info.InstalledUICulture.Name
+            ' The tags below pair the language code with itself in capitals ("ru-RU"), so the
+            ' culture's language is written that way and any region of a language (en-US, en-GB)
+            ' matches. Only a first run, with no language stored yet, takes the culture's: a pick
+            ' is kept. Each match only writes the registry value; nothing is loaded until after
+            ' the Try.
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing) Is Nothing Then lang = My.Computer.Info.InstalledUICulture.TwoLetterISOLanguageName
+            lang = lang & "-" & UCase(lang)
             If lang = "ru-RU" Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "ru.lng")
             If lang = "az-AZ" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "az.lng")
             End If
-            If lang = "al-AL" Then
+            If lang = "sq-SQ" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "sq.lng")
             End If
             If lang = "en-EN" Then
@@ -64,7 +67,7 @@ Public Class Form1
             If lang = "bg-BG" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "bg.lng")
             End If
-            If lang = "cy-Cy" Then
+            If lang = "cy-CY" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "cy.lng")
             End If
             If lang = "hu-HU" Then
@@ -209,10 +212,11 @@ Public Class Form1
             MsgBox(ex.Message)
         End Try
         ' The file name comes from the registry: the culture match above, or a value left by an
-        ' earlier run or a language pick. A culture with no match keeps the stored name. Files are
+        ' earlier run or a language pick. A culture with no match keeps the stored name, and with
+        ' no name stored yet the English file is read (the language is picked here). Files are
         ' read as UTF-16 (Encoding.Unicode), and each language file needs at least 219 lines,
         ' because entries up to lines(218) are used.
-        lines = System.IO.File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        lines = System.IO.File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
         Label1.Text = lines(102)
         If My.Computer.Network.IsAvailable = False Then
             Label1.Text = lines(104)
@@ -285,7 +289,10 @@ Public Class Form1
         ' Any failure, such as a missing image, is ignored, so hovering never raises a message.
         Try
             Form2.Show()
+            ' The previous preview is released once the new one is in place.
+            Dim shown As Image = Form2.BackgroundImage
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag.png")
+            shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
             k = MousePosition.X.ToString
             d = MousePosition.Y
@@ -318,7 +325,9 @@ Public Class Form1
         Dim d As Integer
         Try
             Form2.Show()
+            Dim shown As Image = Form2.BackgroundImage
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag2.png")
+            shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
             k = MousePosition.X.ToString
             d = MousePosition.Y
@@ -349,7 +358,9 @@ Public Class Form1
         Dim d As Integer
         Try
             Form2.Show()
+            Dim shown As Image = Form2.BackgroundImage
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag3.png")
+            shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
             k = MousePosition.X.ToString
             d = MousePosition.Y
