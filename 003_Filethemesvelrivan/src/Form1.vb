@@ -18,7 +18,7 @@ Public Class Form1
 
         ' The file name comes from the registry and the file is read as UTF-16. This runs in the
         ' constructor, outside the Try in Form1_Load, so a failure here is not caught there.
-        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), Encoding.Unicode)
+        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), Encoding.Unicode)
 
         ' この呼び出しはデザイナで必要です。
         InitializeComponent()
@@ -49,6 +49,11 @@ Public Class Form1
             '/*****************************************************************
 
             'delete folder Temp if files exists
+
+            ' The temp paths below have no drive, so the current directory is moved to the system
+            ' drive first; the theme's own path is made full while the start directory still holds.
+            Dim themeFile As String = Path.GetFullPath(My.Application.CommandLineArgs(0))
+            Directory.SetCurrentDirectory(Environment.GetEnvironmentVariable("SystemDrive") & "\")
 
             If File.Exists("\windows\temp\Themes.velrivan") Then
                 ' The temp files are cleared first because the later File.Copy does not overwrite.
@@ -111,7 +116,7 @@ Public Class Form1
 
             'Create file Temp themes
 
-            File.Copy(My.Application.CommandLineArgs(0), "\windows\temp\Themes.velrivan")
+            File.Copy(themeFile, "\windows\temp\Themes.velrivan")
 
             '/*****************************************************************
             'set current directory
