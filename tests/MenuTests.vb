@@ -54,10 +54,21 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub AnUnregisteredUserIsSentToPrimaryWindowAndTheBarCloses()
-        Fresh(reg:=Nothing)
-        Dim f = Shown(Of menu.Form1)()
-        Assert.True(Appeared("primary window.exe"))
-        Assert.True(f.IsDisposed)
+    Public Sub AnUnregisteredUserOrOneWithNoLanguageIsSentToPrimaryWindowAndTheBarCloses()
+        For Each unset In {"reg", "Language"}
+            Fresh(If(unset = "Language", Nothing, "en.lng"), If(unset = "reg", Nothing, "1"))
+            Dim f = Shown(Of menu.Form1)()
+            Assert.True(Appeared("primary window.exe"), unset)
+            Assert.True(f.IsDisposed, unset)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub WithoutCompositionTheBarGetsThePlainColour()
+        Fresh()
+        Using f = Shown(Of menu.Form1)()
+            PaintedWithoutComposition(f)
+            Assert.Equal(SystemColors.Control, f.BackColor)
+        End Using
     End Sub
 End Class

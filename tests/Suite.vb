@@ -88,6 +88,20 @@ Public Module Suite
         Return seen.ToString()
     End Function
 
+    ''' <summary>Paints each form as Windows does when desktop composition is off.</summary>
+    Public Sub PaintedWithoutComposition(ParamArray forms As Form())
+        Environment.SetEnvironmentVariable("DWM_COMPOSITION", "0")
+        Try
+            For Each f In forms
+                Using g = f.CreateGraphics()
+                    Raise(f, "OnPaint", New PaintEventArgs(g, f.ClientRectangle))
+                End Using
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("DWM_COMPOSITION", Nothing)
+        End Try
+    End Sub
+
     ''' <summary>Lets the form's queued messages (Load, timers, paint) run.</summary>
     Public Sub Pump(Optional ms As Integer = 50)
         Dim stopAt = Now.AddMilliseconds(ms)

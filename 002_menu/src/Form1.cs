@@ -96,11 +96,12 @@ namespace menu {
             finally {
                 Monitor.Exit((object)obj);
             }
-            // The language file is read before the controls exist, so a missing file or registry
-            // value throws out of the constructor and the bar never appears. The file is decoded
-            // as UTF-16 (Encoding.Unicode) and read once. Tooltips later index into it, so it must
-            // have at least 216 lines.
-            lines = System.IO.File.ReadAllLines(Conversions.ToString(Operators.ConcatenateObject((object)(Application.StartupPath + "\\Language\\"), My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", null))), System.Text.Encoding.Unicode);
+            // The language file is read before the controls exist, so a missing file throws out of
+            // the constructor and the bar never appears; with no language stored yet the English
+            // file is read, and Load sends the user to setup. The file is decoded as UTF-16
+            // (Encoding.Unicode) and read once. Tooltips later index into it, so it must have at
+            // least 216 lines.
+            lines = System.IO.File.ReadAllLines(Conversions.ToString(Operators.ConcatenateObject((object)(Application.StartupPath + "\\Language\\"), My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", "en.lng"))), System.Text.Encoding.Unicode);
             InitializeComponent();
         }
 
@@ -477,7 +478,7 @@ namespace menu {
         /// </summary>
         private void Form1_Load(object sender, System.EventArgs e) {
             try {
-                string _language = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", null));
+                string _language = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", ""));
                 var _reg = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\reg", "reg", null));
                 // The single | evaluates both sides, so "reg" is always converted to a number,
                 // even when the language is empty. A non-numeric "reg" therefore throws and ends
@@ -550,7 +551,7 @@ namespace menu {
         /// This runs on every paint, so glass is reapplied whenever composition is turned back on
         /// while the bar is open. With composition active the background is black, because DWM
         /// draws black client pixels in the extended frame as glass. Without composition the
-        /// background falls back to Transparent.
+        /// background falls back to the plain window colour (a form takes no transparent one).
         /// </summary>
         public void form1_Paint(object sender, System.Windows.Forms.PaintEventArgs e) {
             int enabled = 0;
@@ -564,7 +565,7 @@ namespace menu {
                 DwmExtendFrameIntoClientArea(handle, ref h);
                 BackColor = Color.Black;
             } else {
-                BackColor = Color.Transparent;
+                BackColor = SystemColors.Control;
             }
         }
 
@@ -581,10 +582,11 @@ namespace menu {
             }
             if (e.Button == System.Windows.Forms.MouseButtons.Right) {
 
-                // A right click opens the window's system menu at the cursor. Flags 0 and a null
-                // rectangle give the default placement, and the handle receives the chosen
-                // command.
-                TrackPopupMenu((IntPtr)GetSystemMenu(this.Handle, 0), 0, Cursor.Position.X, Cursor.Position.Y, 0, this.Handle, 0);
+                // A right click opens the window's system menu at the cursor. 0x100
+                // (TPM_RETURNCMD) returns the chosen command, which is sent as WM_SYSCOMMAND
+                // (0x112), as Windows does for its own system menu.
+                lParam = 0;
+                SendMessage((int)this.Handle, 0x112, TrackPopupMenu((IntPtr)GetSystemMenu(this.Handle, 0), 0x100, Cursor.Position.X, Cursor.Position.Y, 0, this.Handle, 0), ref lParam);
             }
         }
 
