@@ -84,7 +84,8 @@ Public Class Form1
 
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TrackPopupMenu(GetSystemMenu(Me.Handle, 0), 0, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, Nothing)
+            ' The picked item (&H100, TPM_RETURNCMD) is sent as WM_SYSCOMMAND (&H112).
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(GetSystemMenu(Me.Handle, 0), &H100, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, Nothing), 0)
 
         End If
     End Sub
