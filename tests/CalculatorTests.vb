@@ -117,7 +117,11 @@ Public Class CalculatorTests
         Fresh()
         Stored("form", "Color display", Color.Red.ToArgb())
         Stored("form", "display2", 0)
+        ' No context menu colours are stored, and the steps after them still run.
+        Stored("form\position velrivan", "x", 120)
+        Stored("form\position velrivan", "y", 90)
         Using f = Shown(Of Calc.Form1)()
+            Assert.Equal(New Point(120, 90), f.Location)
             Assert.Equal(Color.Red.ToArgb(), f.Panel1.BackColor.ToArgb())
             Assert.False(f.Label1.Visible)
             Assert.Equal(f.Panel1.Height, f.displayText.Height)
@@ -143,8 +147,22 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
-    Public Sub AnUnregisteredUserIsSentToPrimaryWindow()
+    Public Sub WithoutCompositionTheWindowAndAboutBoxGetThePlainColour()
+        Fresh()
+        Using f = Shown(Of Calc.Form1)(), about As New Calc.AboutBox1
+            PaintedWithoutComposition(f, about)
+            Assert.Equal(SystemColors.Control, f.BackColor)
+            Assert.Equal(SystemColors.Control, about.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnUnregisteredUserOrOneWithNoLanguageIsSentToPrimaryWindow()
         Fresh(reg:="0")
+        Using f = Shown(Of Calc.Form1)()
+            Assert.True(Appeared("primary window.exe"))
+        End Using
+        Fresh(language:=Nothing)
         Using f = Shown(Of Calc.Form1)()
             Assert.True(Appeared("primary window.exe"))
         End Using

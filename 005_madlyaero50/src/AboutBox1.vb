@@ -8,7 +8,7 @@ Public NotInheritable Class AboutBox1
     Public Sub New()
         ' Each line of the language file is one label, picked by position (223 to 225 in Load), so
         ' the file's line order must not change. The file is read as UTF-16.
-        lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
         ' Этот вызов является обязательным для конструктора форм Windows Forms.
         InitializeComponent()
 
@@ -51,6 +51,7 @@ Public NotInheritable Class AboutBox1
             Dim FNT As Font = New Font(Me.Font.FontFamily, 20, Me.Font.Style, GraphicsUnit.Pixel)
             ' The halo is built once here and reused on every Paint.
             haloBmp = halotext(birth, FNT, glcolor, forcolor)
+            FNT.Dispose()
         Catch ex As Exception
             ' On any failure the error goes to Form2's log, and haloBmp stays Nothing, so Paint
             ' skips it.
@@ -73,7 +74,8 @@ Public NotInheritable Class AboutBox1
         End If
         'меню формы
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            TrackPopupMenu(GetSystemMenu(Me.Handle, 0), 0, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0)
+            ' The picked item (&H100, TPM_RETURNCMD) is sent as WM_SYSCOMMAND (&H112).
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(GetSystemMenu(Me.Handle, 0), &H100, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0), 0)
         End If
     End Sub
 
@@ -89,7 +91,8 @@ Public NotInheritable Class AboutBox1
             Me.BackColor = Color.Black
         Else
             'Remove glass on operating systems (windows vistas/sevens /ctp build without dwm enabled
-            Me.BackColor = Color.Transparent
+            ' A form takes no transparent colour, so it gets the plain window colour.
+            Me.BackColor = SystemColors.Control
         End If
         If haloBmp IsNot Nothing Then
             Dim onCenter As Point = New Point(20, 20)
@@ -124,8 +127,10 @@ Public NotInheritable Class AboutBox1
         path.AddString(text, fnt.FontFamily, fnt.Style, fnt.Size, rcsrc, StringFormat.GenericTypographic)
         'rember to draw multiple time using the harlo color pen for the first pass to expand 
         'width text outline and our second pass using haloBrush to fill expanded area
-        gr.DrawPath(New Pen(haloColor, 1f), path)
-        gr.FillPath(New SolidBrush(haloColor), path)
+        Dim haloPen As New Pen(haloColor, 1.0F), haloBrush As New SolidBrush(haloColor)
+        gr.DrawPath(haloPen, path)
+        gr.FillPath(haloBrush, path)
+        haloPen.Dispose() : haloBrush.Dispose()
         gr.Dispose()
 
         ' create output bitmap
@@ -142,9 +147,12 @@ Public NotInheritable Class AboutBox1
         rcsrc.Offset(1, 1)
         ' Overlay selected text (without color fill)
         gr.DrawImage(bmp, rcsrc)
+        bmp.Dispose()
         ' The sharp text is filled at the unshifted position over the halo, which is shifted by
         ' one pixel.
-        gr.FillPath(New SolidBrush(foreColor), path)
+        Dim foreBrush As New SolidBrush(foreColor)
+        gr.FillPath(foreBrush, path)
+        foreBrush.Dispose()
         gr.Dispose()
         path.Dispose()
         Return bmpret

@@ -8,13 +8,11 @@ Partial Public Class Form1
             Dim reg As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\reg", "reg", Nothing)
             ' When no language is stored or reg is 0, the setup window is started and none of the
             ' loading below runs.
-            If lng.Length = 0 Or reg = 0 Then
+            If Len(lng) = 0 Or reg = 0 Then
                 Process.Start(Application.StartupPath & "\primary window.exe") : Exit Sub
             Else
             End If
         Catch ex As Exception
-            ' If the values are absent, GetValue returns Nothing, Length throws, and after this
-            ' message loading goes on.
             MsgBox(ex.Message & "(global error)")
         End Try
 
@@ -167,7 +165,7 @@ Partial Public Class Form1
             End Try
             Try
                 Dim c As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button fore color", Nothing)
-                If c.Length = 0 Then
+                If Len(c) = 0 Then
                 Else
                     Button1.ForeColor = Color.FromArgb(c)
                     Call forceColor()
@@ -218,12 +216,12 @@ Partial Public Class Form1
 
                 Dim cm1 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
                 Dim cm2 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
-                If cm1.Length = 0 Then
+                If Len(cm1) = 0 Then
 
                 Else
                     CM.BackColor = Color.FromArgb(cm1)
                 End If
-                If cm2.Length = 0 Then
+                If Len(cm2) = 0 Then
 
                 Else
                     CM.ForeColor = Color.FromArgb(cm2)
@@ -331,8 +329,9 @@ Partial Public Class Form1
         End If
 
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ' A right click opens the window's system menu at the cursor.
-            TrackPopupMenu(GetSystemMenu(Me.Handle, 0), 0, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0)
+            ' A right click opens the window's system menu at the cursor. &H100 (TPM_RETURNCMD)
+            ' returns the picked item, which is sent as WM_SYSCOMMAND (&H112) as Windows does.
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(GetSystemMenu(Me.Handle, 0), &H100, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0), 0)
         End If
 
     End Sub
@@ -348,8 +347,9 @@ Partial Public Class Form1
                 ' With the frame extended over the client area, black pixels are drawn as glass.
                 Me.BackColor = Color.Black
             Else
-                ' Without desktop composition there is no glass to show.
-                Me.BackColor = Color.Transparent
+                ' Without desktop composition there is no glass to show, and a form takes no
+                ' transparent colour, so it gets the plain window colour.
+                Me.BackColor = SystemColors.Control
             End If
         End If
         'aero

@@ -19,7 +19,7 @@ Partial Public Class Form1
 
     Public Sub New()
         ' The language file is read before Load, which takes its captions by position.
-        lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
         InitializeComponent()
         ' Closing hides the calculator to the tray when "form Notify Icon" is 1; men4 sets 0 to exit.
         exitt = 1
@@ -96,7 +96,10 @@ Partial Public Class Form1
                     Me.WindowState = FormWindowState.Minimized
                     Me.Hide()
                     NotifyIcon1.Visible = True
+                    ' Each close builds the icon and menu anew, so the previous ones are released.
+                    Dim trayIcon As System.Drawing.Icon = NotifyIcon1.Icon
                     NotifyIcon1.Icon = New System.Drawing.Icon(Application.StartupPath & "\calc.ico")
+                    trayIcon?.Dispose()
                     ' lines must hold at least 177 entries, because indices 172 to 176 label the
                     ' tray icon and its menu.
                     NotifyIcon1.Text = lines(172)
@@ -121,6 +124,7 @@ Partial Public Class Form1
                     m1_o5.Tag = "4"
                     AddHandler m1_o5.Click, AddressOf men4
                     m1.Items.Add(m1_o5)
+                    NotifyIcon1.ContextMenuStrip?.Dispose()
                     NotifyIcon1.ContextMenuStrip = m1
 
                     ' Double-clicking the tray icon restores the window through men5.
@@ -132,14 +136,14 @@ Partial Public Class Form1
                     If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 1 Then
                         m1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
                     End If
-                    ' An empty string keeps the default color. A stored value is converted to an
-                    ' Integer and read as a packed ARGB color.
+                    ' An empty or missing value keeps the default color. A stored value is converted
+                    ' to an Integer and read as a packed ARGB color.
                     Dim color As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
                     Dim forecolor As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
-                    If color.Length <> 0 Then
+                    If Len(color) <> 0 Then
                         m1.BackColor = System.Drawing.Color.FromArgb(color)
                     End If
-                    If forecolor.Length <> 0 Then
+                    If Len(forecolor) <> 0 Then
                         m1.ForeColor = System.Drawing.Color.FromArgb(forecolor)
                     End If
                     ' This is the step that keeps the application running. It must stay after all
@@ -227,7 +231,7 @@ Partial Public Class Form1
             Try
                 My.Computer.Clipboard.SetText(displayText.Text)
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Information)
             End Try
 
         End If

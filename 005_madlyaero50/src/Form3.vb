@@ -57,7 +57,8 @@ Public Class Form3
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' ControlBox is False, so a right click is the way to reach the system menu.
             Dim hMenu As IntPtr = GetSystemMenu(Me.Handle, False)
-            TrackPopupMenu(hMenu, 0, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0)
+            ' The picked item (&H100, TPM_RETURNCMD) is sent as WM_SYSCOMMAND (&H112).
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(hMenu, &H100, Cursor.Position.X, Cursor.Position.Y, 0, Me.Handle, 0), 0)
         End If
     End Sub
 
