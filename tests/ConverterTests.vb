@@ -38,6 +38,17 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
+    Public Sub WithNoRoundingChosenTheResultIsExactAndAnEmptiedResultStaysEmpty()
+        Fresh()
+        Using f = Shown(Of converter.Form5)()
+            Assert.Equal("0.0833333333333333", Converted(f, 0, "1", 1, 2))
+            Stored("converter", "Round", "4")
+            f.TextBox2.Text = ""
+            Assert.Equal("", f.TextBox2.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OnlyDigitsBackspaceAndTheDecimalSeparatorGetIn()
         Fresh()
         Using f = Shown(Of converter.Form5)()

@@ -211,8 +211,9 @@ Partial Public Class Form5
         readValue1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
         ' A missing registry entry converts to 0 here.
         Dim round As Integer = readValue1
-        ' "0" means results are shown exactly as produced, without rounding.
-        If readValue1 = "0" Then Exit Sub
+        ' "0", like a value never chosen, means results are shown exactly as produced, without
+        ' rounding. Text that is no number (an emptied box) is left as it is.
+        If round = 0 Or Not IsNumeric(TextBox2.Text) Then Exit Sub
         Dim txt1 As Decimal = TextBox2.Text
         ' Math.Round on Decimal rounds halves to even, so with 4 places 1.00005 gives 1.0000 and
         ' 1.00015 gives 1.0002. Assigning Text runs this handler again with the rounded value.
