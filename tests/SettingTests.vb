@@ -22,13 +22,13 @@ Public Class SettingTests
         Fresh()
         StoredSizes()
         Stored("form", "form top most", 1)
-        ' A missing speed would stop the load at the animation mode, as it does on Windows.
-        Stored("form", "animation speed", 5)
         Stored("other", "ver con", "5.0.0.0")
         Dim l = Lines("en.lng")
         Using f = Shown(Of Setting_velrivan.Form1)()
             Assert.True(f.CheckBox2.Checked)
             Assert.False(f.CheckBox3.Checked)
+            ' The slide mode is the default; with no speed saved yet it starts at 1.
+            Assert.Equal(1D, f.NumericUpDown3.Value)
             Assert.Equal(350D, f.NumericUpDown4.Value)
             Assert.Equal(700D, f.NumericUpDown6.Value)
             Assert.Equal(l(105), f.Button1.Text)
@@ -150,6 +150,35 @@ Public Class SettingTests
     End Sub
 
     <Fact>
+    Public Sub AUserWithNoLanguageIsSentToPrimaryWindow()
+        Fresh(language:=Nothing)
+        Using f = Shown(Of Setting_velrivan.Form1)()
+            Assert.True(Appeared("primary window.exe"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheEditorKeepsItsSizeWithNoneSavedAndSlidesToTheSavedFullWidth()
+        Fresh()
+        Dim editor = OpenEditor(DialogResult.Yes)
+        ' The designer's 322 x 342, as the form font scales it.
+        Assert.True(editor.ClientSize.Width >= 322 AndAlso editor.ClientSize.Height >= 342, editor.ClientSize.ToString())
+        Answering(Sub() editor.Close(), DialogResult.No)
+        StoredSizes()
+        ' Under the screen's 640 width, to which Mono holds a window.
+        Stored("form\size", "fullX", "600")
+        Stored("form", "animation setting", 0)
+        Stored("form", "animation speed", 10)
+        editor = OpenEditor(DialogResult.Yes)
+        Click(editor.Button28)
+        Assert.True(Until(Function() Not editor.FormSize.Enabled))
+        Assert.Equal(600, editor.Width)
+        PaintedWithoutComposition(editor)
+        Assert.Equal(SystemColors.Control, editor.BackColor)
+        Answering(Sub() editor.Close(), DialogResult.No)
+    End Sub
+
+    <Fact>
     Public Sub TheErrorIndicatorOpensTheErrorLog()
         Fresh()
         Using f = Shown(Of Setting_velrivan.Form1)()
@@ -162,6 +191,13 @@ Public Class SettingTests
 
     <Fact>
     Public Sub AnExportedThemeInstallsBackThroughFileThemes()
+        ' With nothing saved yet (no layout folder, no images) the export still packs main.
+        Fresh()
+        IO.File.Delete("/windows/temp/madly.velrivan")
+        Using f = Shown(Of Setting_velrivan.Form1)()
+            Answering(Sub() Click(f.Button16), DialogResult.Cancel)
+        End Using
+        Assert.True(IO.File.Exists("/windows/temp/madly.velrivan"))
         Fresh()
         StoredSizes()
         Dim layout = IO.Path.Combine(IO.Path.GetTempPath(), "layout")

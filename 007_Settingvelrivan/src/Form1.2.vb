@@ -11,7 +11,7 @@ Partial Public Class Form1
         Try
             Dim vers As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
             Dim reg As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\reg", "reg", Nothing)
-            If vers.Length = 0 Or reg = 0 Then
+            If Len(vers) = 0 Or reg = 0 Then
                 Process.Start(Application.StartupPath & "\" & "primary window.exe")
                 Me.Close()
             End If
@@ -316,8 +316,9 @@ Partial Public Class Form1
             SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ' A right click opens the window's own system menu at the cursor position.
-            TrackPopupMenu(GetSystemMenu(Me.Handle, 0), 0, Cursor.Position.X, Cursor.Position.Y, 0, (Me.Handle), 0)
+            ' A right click opens the window's own system menu at the cursor position. The picked
+            ' item (&H100, TPM_RETURNCMD) is sent as WM_SYSCOMMAND (&H112), as Windows does.
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(GetSystemMenu(Me.Handle, 0), &H100, Cursor.Position.X, Cursor.Position.Y, 0, (Me.Handle), 0), 0)
         End If
     End Sub
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
@@ -333,11 +334,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Label1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label1.MouseLeave
+        Dim shown As Image = Label1.Image
         Label1.Image = New Bitmap(Application.StartupPath & "\Setting Image\VELRIVAN.png")
+        shown?.Dispose()
     End Sub
 
     Private Sub Label1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label1.MouseMove
+        ' The replaced image is released, as every move loads a new one.
+        Dim shown As Image = Label1.Image
         Label1.Image = New Bitmap(Application.StartupPath & "\Setting Image\VELRIVAN2.png")
+        shown?.Dispose()
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

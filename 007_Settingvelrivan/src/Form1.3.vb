@@ -186,8 +186,9 @@ Partial Public Class Form1
             NumericUpDown3.DecimalPlaces = 0
             NumericUpDown3.Maximum = 10
             NumericUpDown3.Minimum = 1
-            ' "animation speed" must already hold a number from 1 to 10. An absent value converts
-            ' to 0, which is below Minimum, and the assignment throws.
+            ' "animation speed" holds a number from 1 to 10. An absent value would convert to 0,
+            ' below Minimum, so it gets the default 1 first, as the opacity mode does.
+            If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed", Nothing) Is Nothing Then My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed", 1)
             NumericUpDown3.Value = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed", Nothing)
         End If
     End Sub

@@ -11,14 +11,15 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         ' The old folder is removed first because File.Copy below does not overwrite. A file left
-        ' from an earlier export would make the copy throw.
+        ' from an earlier export would make the copy throw. The current directory is its parent,
+        ' since a folder that is the current directory cannot be removed.
         If Directory.Exists("\windows\temp\velriVanT") Then Directory.Delete("\windows\temp\velriVanT", True)
         Directory.CreateDirectory("\windows\temp\velriVanT")
-        Directory.SetCurrentDirectory("\windows\temp\velriVanT")
+        Directory.SetCurrentDirectory("\windows\temp")
 
         Dim pathFolder As String = "\windows\temp\velriVanT"
         Dim regpath As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing)
-        If regpath.Length <> 0 Then
+        If Len(regpath) <> 0 Then
             ' Only files that exist are copied. A missing one is simply absent from the package,
             ' because the parts below are added only for files found in the temp folder.
             If File.Exists(regpath + "\buttonPoz") Then File.Copy(regpath + "\buttonPoz", pathFolder + "\buttonPoz")
@@ -27,17 +28,17 @@ Partial Public Class Form1
             If File.Exists(regpath + "\displaySize") Then File.Copy(regpath + "\displaySize", pathFolder + "\displaySize")
         End If
         Dim imageButton As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", Nothing)
-        If imageButton.Length <> 0 Then
+        If Len(imageButton) <> 0 Then
             ' The image is stored under a fixed name ending in .png, whatever the source file's
             ' extension is.
             If File.Exists(imageButton) Then File.Copy(imageButton, pathFolder + "\imageButton.png")
         End If
         Dim imageDisplay As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path images", Nothing)
-        If imageDisplay.Length <> 0 Then
+        If Len(imageDisplay) <> 0 Then
             If File.Exists(imageDisplay) Then File.Copy(imageDisplay, pathFolder + "\imageDisplay.png")
         End If
         Dim imageForm As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "image form", Nothing)
-        If imageForm.Length <> 0 Then
+        If Len(imageForm) <> 0 Then
             If File.Exists(imageForm) Then File.Copy(imageForm, pathFolder + "\imageForm.png")
         End If
         'main setting

@@ -51,9 +51,10 @@ Partial Public Class Form1
     Private Sub Form1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Try
             Me.PictureBox3.Hide()
-            ' If this throws (for example, the registry value is missing), loads() and the frame
-            ' extension are skipped and the error is logged below.
-            lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+            ' If this throws (for example, the language file is missing), loads() and the frame
+            ' extension are skipped and the error is logged below. With no language stored yet
+            ' the English file is read, and loads() sends the user to setup.
+            lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
             loads()
             Dim hWnd As IntPtr = Me.Handle     'Provide the hWnd of the form you want to extend
             ' The third value is the top inset, set to the form's height so the glass frame covers

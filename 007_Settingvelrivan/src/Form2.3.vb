@@ -273,8 +273,7 @@ Partial Public Class Form2
                         FormSize.Enabled = False
 
                     End If
-                End If
-                If formSizeTimer = 1 Then
+                ElseIf formSizeTimer = 1 Then
 
                     Me.Width = Me.Width - (animation_speed)
                     If Me.Width <= settingAnimationSpeed Then
@@ -365,8 +364,7 @@ Partial Public Class Form2
                     FormSize.Dispose()
                     FormSize.Enabled = False
                 End If
-            End If
-            If formSizeTimer = 1 Then
+            ElseIf formSizeTimer = 1 Then
 
                 Me.Width = Me.Width - 5
                 If Me.Width <= 339 Then

@@ -44,7 +44,7 @@ Partial Public Class Form2
         Dim response As MsgBoxResult
         ' The language file is read when the editor opens, not when the form is created (Form1's size
         ' boxes create it earlier), so a language picked in between shows.
-        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing), System.Text.Encoding.Unicode)
+        lines = File.ReadAllLines(Application.StartupPath & "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
 
         response = MsgBox(lines(196), MsgBoxStyle.YesNo)
         If response = MsgBoxResult.Yes Then
@@ -80,8 +80,9 @@ Partial Public Class Form2
             modVELRIVAN = True
 
             Try
-                Me.Height = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormY", Nothing)
-                Me.Width = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormX", Nothing)
+                ' With no size saved yet the form keeps its own size.
+                Me.Height = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormY", Me.Height)
+                Me.Width = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormX", Me.Width)
             Catch ex As Exception
                 errorForm.RichTextBox1.Text &= vbCrLf & ex.Message & "(error - 14)"
             End Try
@@ -123,10 +124,7 @@ Partial Public Class Form2
                 'foreColorButton
                 Try
                     Dim buttonForeColor As String
-                    ' This reads "display fore color", not "button fore color". The "button fore
-                    ' color" step further down sets Button1.ForeColor again when that value is
-                    ' present, so the later step wins.
-                    buttonForeColor = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display fore color", Nothing)
+                    buttonForeColor = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button fore color", Nothing)
                     If buttonForeColor.Length <> False Then
                         ' The stored value is the signed result of Color.ToArgb, converted back to
                         ' Integer here. For example, opaque red is stored as -65536.

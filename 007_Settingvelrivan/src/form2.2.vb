@@ -111,8 +111,9 @@ Partial Public Class Form2
             ' is set only in this branch.
             Me.BackColor = Color.Black
         Else
-            ' Without composition there is no glass to show through.
-            Me.BackColor = Color.Transparent
+            ' Without composition there is no glass to show through, and a form takes no
+            ' transparent colour, so it gets the plain window colour.
+            Me.BackColor = SystemColors.Control
         End If
     End Sub
     ''' <summary>
@@ -133,8 +134,9 @@ Partial Public Class Form2
         If e.Button = Windows.Forms.MouseButtons.Right Then
             ' GetSystemMenu with 0 (False) returns the window's current system menu without
             ' resetting it. Cursor.Position is in screen coordinates, which TrackPopupMenu
-            ' expects, so the menu opens at the pointer.
-            TrackPopupMenu(GetSystemMenu(Me.Handle, 0), 0, System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y, 0, Me.Handle, 0)
+            ' expects, so the menu opens at the pointer. The picked item (&H100, TPM_RETURNCMD) is
+            ' sent as WM_SYSCOMMAND (&H112), as Windows does.
+            SendMessage(Me.Handle, &H112, TrackPopupMenu(GetSystemMenu(Me.Handle, 0), &H100, System.Windows.Forms.Cursor.Position.X, System.Windows.Forms.Cursor.Position.Y, 0, Me.Handle, 0), 0)
         End If
     End Sub
     ' resize button
