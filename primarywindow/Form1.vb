@@ -3,7 +3,8 @@
 ''' page, and offers three gadget installs with hover previews.
 ''' </summary>
 Public Class Form1
-    Dim lang, reg As String
+    Dim lang As String
+    Dim reg As Integer
     Dim lines() As String
     ''' <summary>
     ''' Order matters here. The list and the registry value must be in place before the language
@@ -90,9 +91,6 @@ Public Class Form1
             End If
             If lang = "da-DA" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "da.lng")
-            End If
-            If lang = "he-HE" Then
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "he.lng")
             End If
             If lang = "he-HE" Then
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "he.lng")
@@ -284,8 +282,6 @@ Public Class Form1
     ''' repeats on every move.
     ''' </summary>
     Private Sub Button1_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button1.MouseMove
-        Dim k As Integer
-        Dim d As Integer
         ' Any failure, such as a missing image, is ignored, so hovering never raises a message.
         Try
             Form2.Show()
@@ -294,11 +290,9 @@ Public Class Form1
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag.png")
             shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
-            k = MousePosition.X.ToString
-            d = MousePosition.Y
             ' MousePosition is in screen coordinates. The 10-pixel offset keeps the preview off
             ' the pointer, so a cursor at (300, 200) places it at (310, 210).
-            Form2.Location = New Point(k + 10, d + 10)
+            Form2.Location = New Point(MousePosition.X + 10, MousePosition.Y + 10)
             Form2.Size = Form2.BackgroundImage.Size
         Catch ex As Exception
 
@@ -321,17 +315,13 @@ Public Class Form1
     ''' Works like the first button's preview, but with drag2.png.
     ''' </summary>
     Private Sub Button2_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button2.MouseMove
-        Dim k As Integer
-        Dim d As Integer
         Try
             Form2.Show()
             Dim shown As Image = Form2.BackgroundImage
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag2.png")
             shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
-            k = MousePosition.X.ToString
-            d = MousePosition.Y
-            Form2.Location = New Point(k + 10, d + 10)
+            Form2.Location = New Point(MousePosition.X + 10, MousePosition.Y + 10)
             Form2.Size = Form2.BackgroundImage.Size
         Catch ex As Exception
 
@@ -354,17 +344,13 @@ Public Class Form1
     ''' Works like the first button's preview, but with drag3.png.
     ''' </summary>
     Private Sub Button3_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Button3.MouseMove
-        Dim k As Integer
-        Dim d As Integer
         Try
             Form2.Show()
             Dim shown As Image = Form2.BackgroundImage
             Form2.BackgroundImage = New Bitmap(Application.StartupPath & "\gadget file\drag3.png")
             shown?.Dispose()
             Form2.BackgroundImageLayout = ImageLayout.Zoom
-            k = MousePosition.X.ToString
-            d = MousePosition.Y
-            Form2.Location = New Point(k + 10, d + 10)
+            Form2.Location = New Point(MousePosition.X + 10, MousePosition.Y + 10)
             Form2.Size = Form2.BackgroundImage.Size
         Catch ex As Exception
 
