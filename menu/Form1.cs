@@ -1,13 +1,11 @@
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 using System;
-using System.Collections.Generic;
 using System.ComponentModel;
 using System.Diagnostics;
 using System.Drawing;
 using System.Runtime.CompilerServices;
 using System.Runtime.InteropServices;
-using System.Threading;
 using System.Windows.Forms;
 
 namespace menu {
@@ -80,28 +78,16 @@ namespace menu {
         [DllImport("dwmapi.dll", CallingConvention = CallingConvention.StdCall, CharSet = System.Runtime.InteropServices.CharSet.Auto, EntryPoint = "DwmIsCompositionEnabled", ExactSpelling = false, PreserveSig = true, SetLastError = false)]
         public static extern void DwmIsCompositionEnabled(ref int enabledptr);
 
-        private static List<WeakReference> __ENCList = new List<WeakReference>();
-
         public Form1() {
             this.Paint += new System.Windows.Forms.PaintEventHandler(form1_Paint);
             Load += new System.EventHandler(Form1_Load);
             this.MouseDown += new System.Windows.Forms.MouseEventHandler(Form1_MouseDown);
-            // Each instance is recorded as a weak reference under a lock, so the list never keeps
-            // a closed form alive.
-            List<WeakReference> obj = __ENCList;
-            Monitor.Enter((object)obj);
-            try {
-                __ENCList.Add(new WeakReference((object)this));
-            }
-            finally {
-                Monitor.Exit((object)obj);
-            }
             // The language file is read before the controls exist, so a missing file throws out of
             // the constructor and the bar never appears; with no language stored yet the English
             // file is read, and Load sends the user to setup. The file is decoded as UTF-16
             // (Encoding.Unicode) and read once. Tooltips later index into it, so it must have at
             // least 216 lines.
-            lines = System.IO.File.ReadAllLines(Conversions.ToString(Operators.ConcatenateObject((object)(Application.StartupPath + "\\Language\\"), My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", "en.lng"))), System.Text.Encoding.Unicode);
+            lines = System.IO.File.ReadAllLines(Application.StartupPath + "\\Language\\" + My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", "en.lng"), System.Text.Encoding.Unicode);
             InitializeComponent();
         }
 
@@ -478,45 +464,38 @@ namespace menu {
         /// </summary>
         private void Form1_Load(object sender, System.EventArgs e) {
             try {
-                string _language = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", ""));
-                var _reg = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\reg", "reg", null));
+                string language = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\Language", "Language", ""));
+                string reg = Conversions.ToString(My.MyProject.Computer.Registry.GetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\reg", "reg", null));
                 // The single | evaluates both sides, so "reg" is always converted to a number,
                 // even when the language is empty. A non-numeric "reg" therefore throws and ends
                 // up in the message box below instead of opening setup.
-                if ((_language.Length == 0) | (Conversions.ToDouble(_reg) == 0)) {
+                if ((language.Length == 0) | (Conversions.ToDouble(reg) == 0)) {
                     // An unconfigured user, meaning an empty language or a "reg" of 0, is sent to
                     // the setup program and this bar closes.
                     Process.Start(Application.StartupPath + "\\primary window.exe");
                     Close();
                 }
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message + "(global error)");
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message + "(global error)");
             }
 
             TopMost = true;
             try {
-                var hWnd = this.Handle;
-                // Sender is the form itself here, so this late-bound read gives the same value as
-                // this.Height. The Rectangle is passed as the four DWM margins in field order
-                // (left, right, top, bottom), so only the top margin is set, to the whole form
-                // height. A form of height 97 gets a 97-pixel top margin, which covers the full
-                // client area.
-                Rectangle r = new Rectangle(0, 0, Conversions.ToInteger(NewLateBinding.LateGet(sender, null, "Height", new object[0], null, null, null)), 0);
-                Rectangle h = r;
-                DwmExtendFrameIntoClientArea(hWnd, ref h);
+                // The Rectangle is passed as the four DWM margins in field order (left, right,
+                // top, bottom), so only the top margin is set, to the whole form height. A form of
+                // height 97 gets a 97-pixel top margin, which covers the full client area.
+                Rectangle margins = new Rectangle(0, 0, Height, 0);
+                DwmExtendFrameIntoClientArea(Handle, ref margins);
 
                 // Each image is loaded from the "menu image" folder next to the exe. A missing
                 // file throws here and skips the remaining images and the tooltip setup.
-                PictureBox1.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL1.png");
-                PictureBox2.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL2.png");
-                PictureBox3.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL3.png");
-                PictureBox4.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL4.png");
-                PictureBox5.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL5.png");
-                PictureBox6.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL6.png");
-                PictureBox7.Image = (Image)new Bitmap(Application.StartupPath + "\\menu image\\IL7.png");
+                PictureBox1.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL1.png");
+                PictureBox2.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL2.png");
+                PictureBox3.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL3.png");
+                PictureBox4.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL4.png");
+                PictureBox5.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL5.png");
+                PictureBox6.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL6.png");
+                PictureBox7.Image = new Bitmap(Application.StartupPath + "\\menu image\\IL7.png");
 
                 // This records this program's version under "other" on every start.
                 My.MyProject.Computer.Registry.SetValue("HKEY_CURRENT_USER\\Software\\velrivan.5.x\\other", "ver menu", My.MyProject.Application.Info.Version);
@@ -540,10 +519,7 @@ namespace menu {
                     ToolTip1.SetToolTip(PictureBox7, lines[215]);
                 }
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
@@ -557,12 +533,10 @@ namespace menu {
             int enabled = 0;
             DwmIsCompositionEnabled(ref enabled);
             if (enabled > 0) {
-                var handle = this.Handle;
                 // Same margins as in Load: left 0, right 0, top equal to the current form height,
                 // bottom 0.
-                Rectangle r = new Rectangle(0, 0, this.Height, 0);
-                Rectangle h = r;
-                DwmExtendFrameIntoClientArea(handle, ref h);
+                Rectangle margins = new Rectangle(0, 0, this.Height, 0);
+                DwmExtendFrameIntoClientArea(this.Handle, ref margins);
                 BackColor = Color.Black;
             } else {
                 BackColor = SystemColors.Control;
@@ -604,7 +578,7 @@ namespace menu {
             // Hovering lifts the icon to Top 10 and leaving lowers it to 20. The designer places
             // it at 25, so after the first hover it rests 5 pixels higher than at start.
             PictureBox1.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         private void PictureBox1_Click(object sender, System.EventArgs e) {
@@ -613,133 +587,115 @@ namespace menu {
                 // launch failure is shown as a message box and does not end the bar.
                 Process.Start(Application.StartupPath + "\\madly calculator aero.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox1_MouseLeave(object sender, System.EventArgs e) {
             // Leave restores the default cursor that the move handler replaced with the hand.
             PictureBox1.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox2_Click(object sender, System.EventArgs e) {
             try {
                 Process.Start(Application.StartupPath + "\\converter.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox2_MouseLeave(object sender, System.EventArgs e) {
             PictureBox2.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox2_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox2.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         private void PictureBox3_Click(object sender, System.EventArgs e) {
             try {
                 Process.Start(Application.StartupPath + "\\Reference material.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox3_MouseLeave(object sender, System.EventArgs e) {
             PictureBox3.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox3_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox3.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         private void PictureBox4_Click(object sender, System.EventArgs e) {
             try {
                 Process.Start(Application.StartupPath + "\\help.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox4_MouseLeave(object sender, System.EventArgs e) {
             PictureBox4.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox4_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox4.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         private void PictureBox5_Click(object sender, System.EventArgs e) {
             try {
                 Process.Start(Application.StartupPath + "\\madly easy math.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox5_MouseLeave(object sender, System.EventArgs e) {
             PictureBox5.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox5_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox5.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         private void PictureBox6_Click(object sender, System.EventArgs e) {
             try {
                 Process.Start(Application.StartupPath + "\\update velrivan.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox6_MouseLeave(object sender, System.EventArgs e) {
             PictureBox6.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox6_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox6.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
 
         /// <summary>
         /// Cursor.Current lasts only until the next mouse message. That is why it is set again on
         /// every MouseMove rather than once on enter.
         /// </summary>
-        private void mauseN() {
+        private void ShowHandCursor() {
             Cursor.Current = Cursors.Hand;
         }
 
-        private void mauseE() {
+        private void ShowDefaultCursor() {
             Cursor.Current = Cursors.Default;
         }
 
@@ -747,21 +703,18 @@ namespace menu {
             try {
                 Process.Start(Application.StartupPath + "\\Setting velrivan.exe");
             } catch (Exception ex) {
-                ProjectData.SetProjectError(ex);
-                Exception ex2 = ex;
-                Interaction.MsgBox(ex2.Message, MsgBoxStyle.Information);
-                ProjectData.ClearProjectError();
+                Interaction.MsgBox(ex.Message, MsgBoxStyle.Information);
             }
         }
 
         private void PictureBox7_MouseLeave(object sender, System.EventArgs e) {
             PictureBox7.Top = 20;
-            mauseE();
+            ShowDefaultCursor();
         }
 
         private void PictureBox7_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e) {
             PictureBox7.Top = 10;
-            mauseN();
+            ShowHandCursor();
         }
     }
 }
