@@ -41,7 +41,7 @@ Public Class Form1
 
             ' GetCommandLineArgs includes the executable path, so a length of 1 means no theme
             ' file was passed.
-            If count.ToString = 1 Then
+            If count = 1 Then
                 Application.Exit()
                 Exit Sub
             End If
@@ -219,10 +219,10 @@ Public Class Form1
 
             Dim ret As String = theme(28)
 
-            ' chart returns the current culture's decimal separator. Both "." and "," are mapped
+            ' DecimalSeparator returns the current culture's decimal separator. Both "." and "," are mapped
             ' to it. For example, "0.05" becomes "0,05" under a comma culture.
-            ret = ret.Replace(".", chart)
-            ret = ret.Replace(",", chart)
+            ret = ret.Replace(".", DecimalSeparator)
+            ret = ret.Replace(",", DecimalSeparator)
 
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", ret)
 
@@ -346,16 +346,15 @@ Public Class Form1
         End Try
 
     End Sub
-    Public Function chart() As String
+    Public Function DecimalSeparator() As String
         ' Assigning the Double 0.5 to a String formats it with the current culture, giving "0.5"
         ' or "0,5".
-        Dim aId As String = 0.5
+        Dim separator As String = 0.5
 
         ' Mid from position 2 with length 3 - 2 = 1 takes just the separator character.
-        aId = Mid(aId, 2, Len(aId) - 2)
+        separator = Mid(separator, 2, Len(separator) - 2)
 
-        chart = aId
-        Return chart
+        Return separator
 
     End Function
     Function IsProcessRunning(ByVal name As String) As Boolean
