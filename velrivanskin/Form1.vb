@@ -35,7 +35,7 @@ Public Class Form1
         ' The Rectangle stands in for the DWM MARGINS struct: X, Y, Width and Height map to the
         ' left, right, top and bottom insets, so only the top edge gets glass. Here the height
         ' comes from the form, not from Panel1.
-        DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, sender.Height, 0))
+        DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Me.Height, 0))
 
         ' If any step here fails, the rest is skipped silently and the flags stay blank.
         Try
@@ -60,9 +60,9 @@ Public Class Form1
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        Dim en As Integer = 0
-        DwmIsCompositionEnabled(en)
-        If en > 0 Then
+        Dim enabled As Integer = 0
+        DwmIsCompositionEnabled(enabled)
+        If enabled > 0 Then
             ' Extends glass over the top 75-pixel panel. Black paint in that area shows as glass;
             ' without composition, the panel falls back to transparent.
             DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Panel1.Height, 0))
