@@ -15,7 +15,7 @@ Partial Public Class Form5
     ''' <summary>
     ''' Holds the raw registry value, which is Nothing when the Round entry has never been written.
     ''' </summary>
-    Dim readValue1
+    Dim storedRound
     ''' <summary>
     ''' Captions shown in the lists; categories and units are matched by text equality, so every
     ''' caption must be distinct.
@@ -25,7 +25,7 @@ Partial Public Class Form5
     Dim Morskaya_milya, Kelvin, Tselsiĭ, Farengyeĭt, Tonna, Tsentner, Kilogramm, Milligramm, Mikrogramm As String
     Dim gramm, Yedinitsa_atomnoĭ_massy, Pound, Untsiya, Drahma, Gran, Dlina, Temperatura, MassaVes As String
     Dim kb_mb, baĭt, kilobaĭt, megabaĭt, gigabaĭt, terabaĭt, petabaĭt As String
-    Dim scorost, kmS, MS, km, mSS, vrem, vek, goG, goU, kaM, ned, syd, chas, MIN, sec As String
+    Dim scorost, kmPerSecond, metrePerSecond, kmPerHour, milesPerHour, vremya, vek, gregorianYear, julianYear, calendarMonth, ned, sutki, chas, MIN, sec As String
     ''' <summary>
     ''' Refills both unit lists with the same units in the same order for the chosen category;
     ''' clearing the lists drops any earlier unit selection.
@@ -137,34 +137,34 @@ Partial Public Class Form5
         End If
         If ComboBox1.SelectedItem = scorost Then
             ComboBox2.Items.Clear()
-            ComboBox2.Items.Add(kmS)
-            ComboBox2.Items.Add(MS)
-            ComboBox2.Items.Add(km)
-            ComboBox2.Items.Add(mSS)
+            ComboBox2.Items.Add(kmPerSecond)
+            ComboBox2.Items.Add(metrePerSecond)
+            ComboBox2.Items.Add(kmPerHour)
+            ComboBox2.Items.Add(milesPerHour)
             ComboBox3.Items.Clear()
-            ComboBox3.Items.Add(kmS)
-            ComboBox3.Items.Add(MS)
-            ComboBox3.Items.Add(km)
-            ComboBox3.Items.Add(mSS)
+            ComboBox3.Items.Add(kmPerSecond)
+            ComboBox3.Items.Add(metrePerSecond)
+            ComboBox3.Items.Add(kmPerHour)
+            ComboBox3.Items.Add(milesPerHour)
         End If
-        If ComboBox1.SelectedItem = vrem Then
+        If ComboBox1.SelectedItem = vremya Then
             ComboBox2.Items.Clear()
             ComboBox2.Items.Add(vek)
-            ComboBox2.Items.Add(goG)
-            ComboBox2.Items.Add(goU)
-            ComboBox2.Items.Add(kaM)
+            ComboBox2.Items.Add(gregorianYear)
+            ComboBox2.Items.Add(julianYear)
+            ComboBox2.Items.Add(calendarMonth)
             ComboBox2.Items.Add(ned)
-            ComboBox2.Items.Add(syd)
+            ComboBox2.Items.Add(sutki)
             ComboBox2.Items.Add(chas)
             ComboBox2.Items.Add(MIN)
             ComboBox2.Items.Add(sec)
             ComboBox3.Items.Clear()
             ComboBox3.Items.Add(vek)
-            ComboBox3.Items.Add(goG)
-            ComboBox3.Items.Add(goU)
-            ComboBox3.Items.Add(kaM)
+            ComboBox3.Items.Add(gregorianYear)
+            ComboBox3.Items.Add(julianYear)
+            ComboBox3.Items.Add(calendarMonth)
             ComboBox3.Items.Add(ned)
-            ComboBox3.Items.Add(syd)
+            ComboBox3.Items.Add(sutki)
             ComboBox3.Items.Add(chas)
             ComboBox3.Items.Add(MIN)
             ComboBox3.Items.Add(sec)
@@ -177,7 +177,7 @@ Partial Public Class Form5
         If ComboBox3.SelectedItem = "" Then
         Else
             If TextBox1.Text.Length = 0 Then Exit Sub
-            madly_P()
+            ConvertNumber()
         End If
     End Sub
     Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox3.SelectedIndexChanged
@@ -185,7 +185,7 @@ Partial Public Class Form5
         If ComboBox2.SelectedItem = "" Then
         Else
             If TextBox1.Text.Length = 0 Then Exit Sub
-            madly_P()
+            ConvertNumber()
         End If
     End Sub
 
@@ -193,31 +193,31 @@ Partial Public Class Form5
         'двойка проверка , является ли введенный символ числом
         e.Handled = True
         ' Blocks every key except digits, backspace and the current culture's decimal separator.
-        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = chart() Then e.Handled = False
+        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = DecimalSeparator() Then e.Handled = False
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
-        madly_P()
+        ConvertNumber()
     End Sub
 
     Private Sub TextBox2_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox2.KeyPress
         e.Handled = True
-        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = chart() Then e.Handled = False
+        If e.KeyChar Like "[0-9]" Or e.KeyChar = Chr(8) Or e.KeyChar = DecimalSeparator() Then e.Handled = False
     End Sub
 
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         'округление знаков после запятой 
         'читаем
-        readValue1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
+        storedRound = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
         ' A missing registry entry converts to 0 here.
-        Dim round As Integer = readValue1
+        Dim round As Integer = storedRound
         ' "0", like a value never chosen, means results are shown exactly as produced, without
         ' rounding. Text that is no number (an emptied box) is left as it is.
         If round = 0 Or Not IsNumeric(TextBox2.Text) Then Exit Sub
-        Dim txt1 As Decimal = TextBox2.Text
+        Dim result As Decimal = TextBox2.Text
         ' Math.Round on Decimal rounds halves to even, so with 4 places 1.00005 gives 1.0000 and
         ' 1.00015 gives 1.0002. Assigning Text runs this handler again with the rounded value.
-        TextBox2.Text = Math.Round(txt1, round)
+        TextBox2.Text = Math.Round(result, round)
     End Sub
 
     ''' <summary>
@@ -228,7 +228,7 @@ Partial Public Class Form5
         If RadioButton1.Checked = True Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "4")
             'получаем нужную вешчь 
-            Button1_Click_1(Button1, e)
+            Button1_Click(Button1, e)
         End If
     End Sub
 
@@ -236,7 +236,7 @@ Partial Public Class Form5
         If RadioButton2.Checked = True Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "6")
             'получаем нужную вешчь 
-            Button1_Click_1(Button1, e)
+            Button1_Click(Button1, e)
         End If
     End Sub
 
@@ -244,7 +244,7 @@ Partial Public Class Form5
         If RadioButton3.Checked = True Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "10")
             'получаем нужную вешчь 
-            Button1_Click_1(Button1, e)
+            Button1_Click(Button1, e)
         End If
     End Sub
 
@@ -253,7 +253,7 @@ Partial Public Class Form5
             ' "0" turns rounding off rather than rounding to whole numbers.
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", "0")
             'получаем нужную вешчь 
-            Button1_Click_1(Button1, e)
+            Button1_Click(Button1, e)
         End If
     End Sub
 
@@ -261,7 +261,7 @@ Partial Public Class Form5
     ''' Appending a character and removing it leaves the input as it was, but raises TextChanged
     ''' twice, which reruns the conversion.
     ''' </summary>
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         TextBox1.Text &= 1
         TextBox1.Text = TextBox1.Text.Remove(TextBox1.Text.Length - 1, 1)
     End Sub
@@ -270,16 +270,16 @@ Partial Public Class Form5
     ''' Returns the current culture's decimal separator: 0.5 becomes "0.5" or "0,5", and one
     ''' character from position 2 gives "." or ",".
     ''' </summary>
-    Function chart() As String
+    Function DecimalSeparator() As String
         ' Relies on 0.5 formatting as one digit, the separator, then one digit.
-        Dim dece As String = 0.5
-        dece = Mid(dece, 2, Len(dece) - 2)
-        Return dece
+        Dim separator As String = 0.5
+        separator = Mid(separator, 2, Len(separator) - 2)
+        Return separator
     End Function
 
     ''' <summary>
     ''' Size of each unit in its category's base unit: metre, kilogram, byte, metre per second and
-    ''' second. Temperatures are not listed; madly_P converts them through kelvin.
+    ''' second. Temperatures are not listed; ConvertNumber converts them through kelvin.
     ''' </summary>
     Dim size As New Dictionary(Of String, Double)
 
@@ -293,27 +293,27 @@ Partial Public Class Form5
         Mikrogramm = "микрограмм" : Yedinitsa_atomnoĭ_massy = "единица атомной массы" : Pound = "фунт"
         Untsiya = "унция" : Drahma = "драхма" : Gran = "гран"
         baĭt = "байт" : kilobaĭt = "килобайт" : megabaĭt = "мегабайт" : gigabaĭt = "гигабайт" : terabaĭt = "терабайт" : petabaĭt = "петабайт"
-        kmS = "км/с" : MS = "м/с" : km = "км/ч" : mSS = "миль/ч"
-        vek = "век" : goG = "григорианский год" : goU = "юлианский год" : kaM = "календарный месяц" : ned = "неделя"
-        syd = "сутки" : chas = "час" : MIN = "минута" : sec = "секунда"
-        Dlina = "Длина" : Temperatura = "Температура" : MassaVes = "Масса (вес)" : kb_mb = "Информация (КБ, МБ)" : scorost = "Скорость" : vrem = "Время"
+        kmPerSecond = "км/с" : metrePerSecond = "м/с" : kmPerHour = "км/ч" : milesPerHour = "миль/ч"
+        vek = "век" : gregorianYear = "григорианский год" : julianYear = "юлианский год" : calendarMonth = "календарный месяц" : ned = "неделя"
+        sutki = "сутки" : chas = "час" : MIN = "минута" : sec = "секунда"
+        Dlina = "Длина" : Temperatura = "Температура" : MassaVes = "Масса (вес)" : kb_mb = "Информация (КБ, МБ)" : scorost = "Скорость" : vremya = "Время"
 
         Dim units() As String = {metr, Dyuĭm, ft, Yard, Milya, Kilometr, Detsimetr, Santimetr, Millimetr, Liga, Furlong, Chyeĭn, Rod, Versta, Kosaya_sazhen, Sazhen, Arshin, Lokot, Vershok, Kabel, Morskaya_milya,
             Tonna, Tsentner, Kilogramm, gramm, Milligramm, Mikrogramm, Yedinitsa_atomnoĭ_massy, Pound, Untsiya, Drahma, Gran,
-            baĭt, kilobaĭt, megabaĭt, gigabaĭt, terabaĭt, petabaĭt, kmS, MS, km, mSS, vek, goG, goU, kaM, ned, syd, chas, MIN, sec}
+            baĭt, kilobaĭt, megabaĭt, gigabaĭt, terabaĭt, petabaĭt, kmPerSecond, metrePerSecond, kmPerHour, milesPerHour, vek, gregorianYear, julianYear, calendarMonth, ned, sutki, chas, MIN, sec}
         Dim sizes() As Double = {1, 0.0254, 0.3048, 0.9144, 1609.344, 1000, 0.1, 0.01, 0.001, 4828.032, 201.168, 20.1168, 5.0292, 1066.8, 2.48, 2.1336, 0.7112, 0.4572, 0.04445, 185.2, 1852,
             1000, 100, 1, 0.001, 0.000001, 0.000000001, 1.6605390666E-27, 0.45359237, 0.028349523125, 0.0017718451953125, 0.00006479891,
             1, 1024, 1024 ^ 2, 1024 ^ 3, 1024 ^ 4, 1024 ^ 5, 1000, 1, 1 / 3.6, 0.44704, 3155695200, 31556952, 31557600, 2629746, 604800, 86400, 3600, 60, 1}
         For i As Integer = 0 To units.Length - 1
             size(units(i)) = sizes(i)
         Next
-        ComboBox1.Items.AddRange(New Object() {Dlina, Temperatura, MassaVes, kb_mb, scorost, vrem})
+        ComboBox1.Items.AddRange(New Object() {Dlina, Temperatura, MassaVes, kb_mb, scorost, vremya})
 
-        readValue1 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
-        If readValue1 = "4" Then RadioButton1.Checked = True
-        If readValue1 = "6" Then RadioButton2.Checked = True
-        If readValue1 = "10" Then RadioButton3.Checked = True
-        If readValue1 = "0" Then RadioButton4.Checked = True
+        storedRound = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\converter", "Round", Nothing)
+        If storedRound = "4" Then RadioButton1.Checked = True
+        If storedRound = "6" Then RadioButton2.Checked = True
+        If storedRound = "10" Then RadioButton3.Checked = True
+        If storedRound = "0" Then RadioButton4.Checked = True
         ' Setting velrivan's version table reads this value.
         My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver con", My.Application.Info.Version)
         ' The two options Setting velrivan writes for the converter.
@@ -327,7 +327,7 @@ Partial Public Class Form5
     ''' through kelvin, the other units through their category's base unit. Nothing is written while
     ''' the number or a unit is missing, or for a result past the Decimal range.
     ''' </summary>
-    Sub madly_P()
+    Sub ConvertNumber()
         Dim number As Double
         If ComboBox2.SelectedItem Is Nothing Or ComboBox3.SelectedItem Is Nothing Then Exit Sub
         If Not Double.TryParse(TextBox1.Text, number) Then Exit Sub
