@@ -41,17 +41,17 @@ Public NotInheritable Class AboutBox1
             Me.Text = String.Format(lines(223) + " {0}", title)
 
             'Glowing Text
-            DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, sender.Height, 0))
+            DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Me.Height, 0))
 
-            Dim glcolor As Color = Color.FromName(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", Nothing))
-            Dim forcolor As Color = Color.FromName(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "forecolor", Nothing))
-            Dim birth As String = (lines(224) + My.Application.Info.ProductName + vbCrLf + String.Format(lines(225) + " {0}", My.Application.Info.Version.ToString()) + vbCrLf + "Author: Example Author ")
+            Dim glowColor As Color = Color.FromName(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", Nothing))
+            Dim textColor As Color = Color.FromName(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "forecolor", Nothing))
+            Dim aboutText As String = (lines(224) + My.Application.Info.ProductName + vbCrLf + String.Format(lines(225) + " {0}", My.Application.Info.Version.ToString()) + vbCrLf + "Author: Example Author ")
             ' The size is in pixels because GraphicsPath.AddString treats the size as an em height
             ' in drawing units. This keeps the halo and the text the same size.
-            Dim FNT As Font = New Font(Me.Font.FontFamily, 20, Me.Font.Style, GraphicsUnit.Pixel)
+            Dim textFont As Font = New Font(Me.Font.FontFamily, 20, Me.Font.Style, GraphicsUnit.Pixel)
             ' The halo is built once here and reused on every Paint.
-            haloBmp = halotext(birth, FNT, glcolor, forcolor)
-            FNT.Dispose()
+            haloBmp = halotext(aboutText, textFont, glowColor, textColor)
+            textFont.Dispose()
         Catch ex As Exception
             ' On any failure the error goes to Form2's log, and haloBmp stays Nothing, so Paint
             ' skips it.
@@ -134,10 +134,10 @@ Public NotInheritable Class AboutBox1
         gr.Dispose()
 
         ' create output bitmap
-        Dim bmpret As Bitmap = New Bitmap(rcsrc.Width, rcsrc.Height)
+        Dim result As Bitmap = New Bitmap(rcsrc.Width, rcsrc.Height)
 
         ' draw source bitmap block into output bitmap
-        gr = Graphics.FromImage(bmpret)
+        gr = Graphics.FromImage(result)
 
         '::::::::::::: Set high quality for our resizing 
         gr.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
@@ -155,7 +155,7 @@ Public NotInheritable Class AboutBox1
         foreBrush.Dispose()
         gr.Dispose()
         path.Dispose()
-        Return bmpret
+        Return result
     End Function
 
     Private Sub PictureBox1_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox1.Click

@@ -4,11 +4,11 @@ Partial Public Class Form1
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Try
-            Dim lng As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
+            Dim language As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
             Dim reg As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\reg", "reg", Nothing)
             ' When no language is stored or reg is 0, the setup window is started and none of the
             ' loading below runs.
-            If Len(lng) = 0 Or reg = 0 Then
+            If Len(language) = 0 Or reg = 0 Then
                 Process.Start(Application.StartupPath & "\primary window.exe") : Exit Sub
             Else
             End If
@@ -46,15 +46,15 @@ Partial Public Class Form1
         End Try
 
         'aero (lite mode)
-        Dim m As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", Nothing) ' 1 without aero 0 news aero
+        Dim lite As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", Nothing) ' 1 without aero 0 news aero
         'aero
-        DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, sender.Height, 0))
+        DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Me.Height, 0))
         ' The decimal button starts with the culture's separator; the saved "standard in floating
         ' ..." value may replace it further down.
-        Button12.Text = chart()
+        Button12.Text = DecimalSeparator()
         Me.Text = lines(7)
         ' All saved appearance settings apply only when "lite" is 0.
-        If m = 0 Then
+        If lite = 0 Then
 
             Try
                 Dim image As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "image form", Nothing)
@@ -85,10 +85,10 @@ Partial Public Class Form1
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-4)"
             End Try
             Try
-                Dim tp As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "form top most", Nothing)
-                If tp.Length = 0 Then
+                Dim formTopMost As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "form top most", Nothing)
+                If formTopMost.Length = 0 Then
                 Else
-                    If tp = 1 Then
+                    If formTopMost = 1 Then
                         Me.TopMost = True
                     End If
                 End If
@@ -98,65 +98,65 @@ Partial Public Class Form1
             End Try
             displayFont()
             Try
-                Dim cd As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "Color display", Nothing)
-                If cd.Length = 0 Then
+                Dim colorDisplay As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "Color display", Nothing)
+                If colorDisplay.Length = 0 Then
                 Else
                     ' Colors are stored as one signed 32-bit ARGB number, e.g. -16777216 is opaque
                     ' black.
-                    Panel1.BackColor = Color.FromArgb(cd)
+                    Panel1.BackColor = Color.FromArgb(colorDisplay)
                 End If
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-6)"
             End Try
-            Dim pih As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path images", Nothing)
+            Dim imagesPath As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path images", Nothing)
             Try
-                If pih.Length = 0 Then
+                If imagesPath.Length = 0 Then
                 Else
-                    Panel1.BackgroundImage = New Bitmap(pih)
+                    Panel1.BackgroundImage = New Bitmap(imagesPath)
                 End If
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-7)"
             End Try
             Try
-                Dim clb As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", Nothing)
-                If clb.Length = 0 Then
+                Dim colorButton As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", Nothing)
+                If colorButton.Length = 0 Then
                 Else
-                    Button1.BackColor = Color.FromArgb(clb)
+                    Button1.BackColor = Color.FromArgb(colorButton)
                     Call button_color()
                 End If
 
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-8)"
             End Try
-            Dim cbdfc As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "standard in floating ...", Nothing)
+            Dim storedSeparator As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "standard in floating ...", Nothing)
             Try
-                If cbdfc.Length = 0 Then
+                If storedSeparator.Length = 0 Then
 
                 Else
                     ' Only "." or "," are accepted; any other stored text keeps the culture
                     ' separator.
-                    If cbdfc = "." Or cbdfc = "," Then Button12.Text = cbdfc
+                    If storedSeparator = "." Or storedSeparator = "," Then Button12.Text = storedSeparator
                 End If
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-9)"
             End Try
 
             Try
-                fontButton = font_Button : Dim sizet As String = sizetButton
-                If fontButton.Length = 0 Or sizet.Length = 0 Then
+                fontButton = font_Button : Dim fontSize As String = sizeButton
+                If fontButton.Length = 0 Or fontSize.Length = 0 Then
 
                 Else
-                    Button1.Font = New Font(fontButton, sizetButton, FontStyle.Regular)
+                    Button1.Font = New Font(fontButton, sizeButton, FontStyle.Regular)
                     Call FontButton_load()
                 End If
             Catch ex As Exception
                 Form2.RichTextBox1.Text &= vbNewLine & ex.Message & "(error-10)"
             End Try
             Try
-                Dim pib As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", Nothing)
-                If pib.Length = 0 Then
+                Dim imageButtonPath As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", Nothing)
+                If imageButtonPath.Length = 0 Then
                 Else
-                    Button1.BackgroundImage = New Bitmap(pib)
+                    Button1.BackgroundImage = New Bitmap(imageButtonPath)
                     Call ImageButton_load()
                 End If
 
@@ -168,7 +168,7 @@ Partial Public Class Form1
                 If Len(c) = 0 Then
                 Else
                     Button1.ForeColor = Color.FromArgb(c)
-                    Call forceColor()
+                    Call button_foreColor()
                 End If
                 Dim d As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display fore color", Nothing)
                 If d.Length = 0 Then
@@ -181,69 +181,68 @@ Partial Public Class Form1
             End Try
             Try
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "style button", Nothing) = 1 Then Call style_button()
-                Dim pe As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver", Nothing)
                 ' Stores the running version on every start outside lite mode.
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver", Application.ProductVersion.ToString)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\other", "ver", Application.ProductVersion)
                 ' The journal window and the fourth menu item share the caption lines(12).
                 Form3.Text = lines(12)
 
                 ' The display's context menu is built at run time with its texts from lines(), so
                 ' it follows the chosen language.
-                Dim CM As New ContextMenuStrip
+                Dim displayMenu As New ContextMenuStrip
 
-                Dim N1, N2, N3, N4 As New ToolStripMenuItem
+                Dim copyItem, cutItem, pasteItem, journalItem As New ToolStripMenuItem
 
-                N1.Text = lines(13)
-                N1.Tag = "1"
-                AddHandler N1.Click, AddressOf CopyToolStripMenuItem_Click
-                CM.Items.Add(N1)
+                copyItem.Text = lines(13)
+                copyItem.Tag = "1"
+                AddHandler copyItem.Click, AddressOf CopyToolStripMenuItem_Click
+                displayMenu.Items.Add(copyItem)
 
-                N2.Text = lines(14)
-                N2.Tag = "2"
-                AddHandler N2.Click, AddressOf CutToolStripMenuItem_Click
-                CM.Items.Add(N2)
+                cutItem.Text = lines(14)
+                cutItem.Tag = "2"
+                AddHandler cutItem.Click, AddressOf CutToolStripMenuItem_Click
+                displayMenu.Items.Add(cutItem)
 
-                N3.Text = lines(15)
-                N3.Tag = "3"
-                AddHandler N3.Click, AddressOf PasteToolStripMenuItem_Click
-                CM.Items.Add(N3)
+                pasteItem.Text = lines(15)
+                pasteItem.Tag = "3"
+                AddHandler pasteItem.Click, AddressOf PasteToolStripMenuItem_Click
+                displayMenu.Items.Add(pasteItem)
 
-                N4.Text = lines(12)
-                N4.Tag = "4"
-                AddHandler N4.Click, AddressOf JournalToolStripMenuItem_Click
-                CM.Items.Add(N4)
-                Panel1.ContextMenuStrip = CM
+                journalItem.Text = lines(12)
+                journalItem.Tag = "4"
+                AddHandler journalItem.Click, AddressOf JournalToolStripMenuItem_Click
+                displayMenu.Items.Add(journalItem)
+                Panel1.ContextMenuStrip = displayMenu
 
-                Dim cm1 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
-                Dim cm2 As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
-                If Len(cm1) = 0 Then
-
-                Else
-                    CM.BackColor = Color.FromArgb(cm1)
-                End If
-                If Len(cm2) = 0 Then
+                Dim menuColor As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
+                Dim menuForeColor As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
+                If Len(menuColor) = 0 Then
 
                 Else
-                    CM.ForeColor = Color.FromArgb(cm2)
+                    displayMenu.BackColor = Color.FromArgb(menuColor)
+                End If
+                If Len(menuForeColor) = 0 Then
+
+                Else
+                    displayMenu.ForeColor = Color.FromArgb(menuForeColor)
                 End If
 
-                Dim pmcax As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "x", Nothing)
-                Dim pmcay As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "y", Nothing)
+                Dim positionX As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "x", Nothing)
+                Dim positionY As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\position velrivan", "y", Nothing)
                 ' A saved coordinate of 0 on either axis means no position is restored, so a
                 ' window at the screen's left or top edge reopens at its default place.
-                If pmcax = 0 Or pmcay = 0 Then
+                If positionX = 0 Or positionY = 0 Then
 
                 Else
-                    Me.Left = pmcax : Me.Top = pmcay
+                    Me.Left = positionX : Me.Top = positionY
                 End If
 
-                Dim peSetting As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing)
-                If peSetting.Length = 0 Then
+                Dim settingFolder As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing)
+                If settingFolder.Length = 0 Then
                 Else
                     ' The saved button and display layout is applied only when "path folder
                     ' setting PL" is set.
                     Call button_poz()
-                    Call buttonSizII()
+                    Call button_size()
                     Call displPoz()
                     Call displSize()
                 End If
@@ -251,10 +250,10 @@ Partial Public Class Form1
                 ' 0 gives system-drawn menus, 1 the manager renderer; other values leave the
                 ' default.
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 0 Then
-                    CM.RenderMode = ToolStripRenderMode.System
+                    displayMenu.RenderMode = ToolStripRenderMode.System
                 End If
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 1 Then
-                    CM.RenderMode = ToolStripRenderMode.ManagerRenderMode
+                    displayMenu.RenderMode = ToolStripRenderMode.ManagerRenderMode
                 End If
 
                 ' A value of 1 starts the calculator minimized.
@@ -359,7 +358,7 @@ Partial Public Class Form1
     ''' Extracts the decimal separator of the current culture: 0.5 becomes "0.5" or "0,5", and
     ''' Mid(s, 2, 3 - 2) keeps only the middle character.
     ''' </summary>
-    Function chart() As String
+    Function DecimalSeparator() As String
         Dim s As String = 0.5
         s = Mid(s, 2, Len(s) - 2)
         Return s
@@ -372,7 +371,7 @@ Partial Public Class Form1
         If sign_Indicator = 0 Then displayText.Text = displayText.Text & 2 _
         Else : If sign_Indicator = 1 Then displayText.Text = 2 : sign_Indicator = 0
 
-        fl = 1
+        numberEntered = 1
         ' Label1 gets every digit in either case.
         Label1.Text &= 2
 
@@ -383,7 +382,7 @@ Partial Public Class Form1
         If sign_Indicator = 0 Then displayText.Text = displayText.Text & 3 _
         Else : If sign_Indicator = 1 Then displayText.Text = 3 : sign_Indicator = 0
 
-        fl = 1
+        numberEntered = 1
         Label1.Text &= 3
 
     End Sub
@@ -393,7 +392,7 @@ Partial Public Class Form1
         If sign_Indicator = 0 Then displayText.Text = displayText.Text & 4 _
         Else : If sign_Indicator = 1 Then displayText.Text = 4 : sign_Indicator = 0
 
-        fl = 1
+        numberEntered = 1
         Label1.Text &= 4
 
     End Sub
@@ -403,7 +402,7 @@ Partial Public Class Form1
         If sign_Indicator = 0 Then displayText.Text = displayText.Text & 5 _
         Else : If sign_Indicator = 1 Then displayText.Text = 5 : sign_Indicator = 0
 
-        fl = 1
+        numberEntered = 1
         Label1.Text &= 5
 
     End Sub
@@ -416,7 +415,7 @@ Partial Public Class Form1
         If sign_Indicator = 0 Then displayText.Text = displayText.Text & key _
         Else : If sign_Indicator = 1 Then displayText.Text = key : sign_Indicator = 0
 
-        fl = 1
+        numberEntered = 1
         Label1.Text &= key
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click

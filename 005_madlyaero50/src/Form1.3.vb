@@ -41,9 +41,9 @@ Partial Public Class Form1
         ' converted to a number.
         If Not displayText.Text = Button12.Text Then
             variable2 = displayText.Text
-            ' With fl at 0 there is no pending operation, and the display simply becomes the first
+            ' With numberEntered at 0 there is no pending operation, and the display simply becomes the first
             ' operand.
-            If fl = 0 Then
+            If numberEntered = 0 Then
                 variable1 = variable2
             Else
                 If addBit = 1 Then
@@ -87,7 +87,7 @@ Partial Public Class Form1
         Return 0
     End Function
     ''' <summary>
-    ''' Clears every operation flag and fl, so the next Calculate treats the display as a fresh
+    ''' Clears every operation flag and numberEntered, so the next Calculate treats the display as a fresh
     ''' first operand.
     ''' </summary>
     Private Function reset_SignBits()
@@ -102,22 +102,18 @@ Partial Public Class Form1
         andBit = 0
         orBit = 0
         xorBit = 0
-        fl = 0
+        numberEntered = 0
         Return 0
     End Function
 #End Region
 #Region "funcs"
     Private Function permutation(ByVal variable1 As Object, ByVal variable2 As Object)
-        Dim permut As Double
         ' nPr = n! / (n-r)!. For example, 5P2 = 120 / 6 = 20.
-        permut = (Factorial(variable1)) / (Factorial(variable1 - variable2))
-        Return permut
+        Return Factorial(variable1) / Factorial(variable1 - variable2)
     End Function
     Private Function combination(ByVal variable1 As Object, ByVal variable2 As Object)
-        Dim combin As Double
         ' nCr = n! / (r! (n-r)!). For example, 5C2 = 120 / (2 * 6) = 10.
-        combin = (Factorial(variable1)) / ((Factorial(variable2)) * (Factorial(variable1 - variable2)))
-        Return combin
+        Return Factorial(variable1) / (Factorial(variable2) * Factorial(variable1 - variable2))
     End Function
     ''' <summary>
     ''' Multiplies temp by temp-1, temp-2 and so on while the factor is at least 1. 5 gives 120, and
@@ -237,22 +233,22 @@ Partial Public Class Form1
 #End Region
 #Region "function's buttons"
     Private Sub Button29_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button29.Click
-        Dim ceil As Double
+        Dim number As Double
         If displayText.Text.Length <> 0 Then
-            ceil = displayText.Text
-            displayText.Text = Math.Ceiling(ceil)
+            number = displayText.Text
+            displayText.Text = Math.Ceiling(number)
             Label1.Text = Label1.Text & displayText.Text
         End If
         sign_Indicator = 1
     End Sub
     Private Sub Button30_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button30.Click
-        Dim ceil As Double
+        Dim number As Double
         If displayText.Text.Length <> 0 Then
-            ceil = displayText.Text
+            number = displayText.Text
             ' Same rule as the reciprocal: the history must end with the display text. The
             ' rounding is banker's, so 2.5 gives 2 and 3.5 gives 4.
             Label1.Text = Label1.Text.Remove(Label1.Text.Length - displayText.Text.Length, displayText.Text.Length)
-            displayText.Text = Math.Round(ceil)
+            displayText.Text = Math.Round(number)
             Label1.Text = Label1.Text & displayText.Text
         End If
         sign_Indicator = 1
@@ -318,20 +314,20 @@ Partial Public Class Form1
         sign_Indicator = 1
     End Sub
     Private Sub Button35_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button35.Click
-        Dim ceil As Double
+        Dim number As Double
         If displayText.Text.Length <> 0 Then
-            ceil = displayText.Text
+            number = displayText.Text
             ' For -2.5, Floor gives -3, while Ceiling and Truncate give -2.
-            displayText.Text = Math.Floor(ceil)
+            displayText.Text = Math.Floor(number)
             Label1.Text = Label1.Text & " Floor " & displayText.Text
         End If
         sign_Indicator = 1
     End Sub
     Private Sub Button40_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button40.Click
-        Dim ceil As Double
+        Dim number As Double
         If displayText.Text.Length <> 0 Then
-            ceil = displayText.Text
-            displayText.Text = Math.Truncate(ceil)
+            number = displayText.Text
+            displayText.Text = Math.Truncate(number)
             Label1.Text = Label1.Text & " Truncate " & displayText.Text
         End If
         sign_Indicator = 1
@@ -367,18 +363,16 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button46.Click
-        Dim fact As Object
-        Dim factt As Double
+        Dim number As Double
         If displayText.Text.Length <> 0 Then
-            factt = displayText.Text
-            fact = Factorial(factt)
-            displayText.Text = fact
+            number = displayText.Text
+            displayText.Text = Factorial(number)
             Label1.Text = Label1.Text & " x! " & displayText.Text
         End If
         sign_Indicator = 1
     End Sub
 #End Region
-#Region "Manual control of the bells"
+#Region "memory"
     Private Sub Button37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button37.Click
         If displayText.Text.Length <> 0 Then
             ' Stores the display only when memory holds 0. Otherwise this recalls the stored
@@ -479,7 +473,7 @@ Partial Public Class Form1
             Label1.Text &= displayText.Text
             ' The negated number is the one being entered: further digits extend it.
             sign_Indicator = 0
-            fl = 1
+            numberEntered = 1
         End If
     End Sub
     ''' <summary>←: drops the last character of the display and of the tape.</summary>

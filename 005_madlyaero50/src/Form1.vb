@@ -2,9 +2,9 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Dim sign_Indicator As Integer
-    Dim fl As Integer
+    Dim numberEntered As Integer
     Dim lines() As String
-    Dim exitt As String
+    Dim hideOnClose As Integer
 
     <System.Runtime.InteropServices.DllImport("dwmapi.dll")> _
     Public Shared Function DwmExtendFrameIntoClientArea(ByVal hWnd As IntPtr, ByRef pMarinset As Rectangle) As Integer
@@ -21,8 +21,8 @@ Partial Public Class Form1
         ' The language file is read before Load, which takes its captions by position.
         lines = IO.File.ReadAllLines(Application.StartupPath + "\Language\" & My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", "en.lng"), System.Text.Encoding.Unicode)
         InitializeComponent()
-        ' Closing hides the calculator to the tray when "form Notify Icon" is 1; men4 sets 0 to exit.
-        exitt = 1
+        ' Closing hides the calculator to the tray when "form Notify Icon" is 1; TrayExit sets 0 to exit.
+        hideOnClose = 1
     End Sub
 
     Friend WithEvents Button2 As System.Windows.Forms.Button
@@ -83,15 +83,14 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' When exitt is 1 and the "form Notify Icon" value is 1, closing hides the window to the tray
+    ''' When hideOnClose is 1 and the "form Notify Icon" value is 1, closing hides the window to the tray
     ''' instead of closing. Any exception before e.Cancel is set lets the close go ahead, and the
     ''' error is logged to Form2.
     ''' </summary>
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            ' exitt is a String, so this comparison depends on VB's late conversion. men4 sets it
-            ' to 0 first so that Application.Exit is not cancelled here.
-            If exitt = 1 Then
+            ' TrayExit sets hideOnClose to 0 first so that Application.Exit is not cancelled here.
+            If hideOnClose = 1 Then
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "form Notify Icon", Nothing) = 1 Then
                     Me.WindowState = FormWindowState.Minimized
                     Me.Hide()
@@ -103,48 +102,48 @@ Partial Public Class Form1
                     ' lines must hold at least 177 entries, because indices 172 to 176 label the
                     ' tray icon and its menu.
                     NotifyIcon1.Text = lines(172)
-                    Dim m1 As New System.Windows.Forms.ContextMenuStrip
-                    Dim m1_o1 As New ToolStripMenuItem
-                    m1_o1.Text = lines(173)
-                    m1_o1.Tag = "1"
-                    AddHandler m1_o1.Click, AddressOf men1
-                    m1.Items.Add(m1_o1)
-                    Dim m1_o2 As New ToolStripMenuItem
-                    m1_o2.Text = lines(174)
-                    m1_o2.Tag = "2"
-                    AddHandler m1_o2.Click, AddressOf men2
-                    m1.Items.Add(m1_o2)
-                    Dim m1_o3 As New ToolStripMenuItem
-                    m1_o3.Text = lines(175)
-                    m1_o3.Tag = "3"
-                    AddHandler m1_o3.Click, AddressOf men3
-                    m1.Items.Add(m1_o3)
-                    Dim m1_o5 As New ToolStripMenuItem
-                    m1_o5.Text = lines(176)
-                    m1_o5.Tag = "4"
-                    AddHandler m1_o5.Click, AddressOf men4
-                    m1.Items.Add(m1_o5)
+                    Dim trayMenu As New System.Windows.Forms.ContextMenuStrip
+                    Dim restoreItem As New ToolStripMenuItem
+                    restoreItem.Text = lines(173)
+                    restoreItem.Tag = "1"
+                    AddHandler restoreItem.Click, AddressOf TrayRestore
+                    trayMenu.Items.Add(restoreItem)
+                    Dim menuItem As New ToolStripMenuItem
+                    menuItem.Text = lines(174)
+                    menuItem.Tag = "2"
+                    AddHandler menuItem.Click, AddressOf TrayStartMenu
+                    trayMenu.Items.Add(menuItem)
+                    Dim aboutItem As New ToolStripMenuItem
+                    aboutItem.Text = lines(175)
+                    aboutItem.Tag = "3"
+                    AddHandler aboutItem.Click, AddressOf TrayAbout
+                    trayMenu.Items.Add(aboutItem)
+                    Dim exitItem As New ToolStripMenuItem
+                    exitItem.Text = lines(176)
+                    exitItem.Tag = "4"
+                    AddHandler exitItem.Click, AddressOf TrayExit
+                    trayMenu.Items.Add(exitItem)
                     NotifyIcon1.ContextMenuStrip?.Dispose()
-                    NotifyIcon1.ContextMenuStrip = m1
+                    NotifyIcon1.ContextMenuStrip = trayMenu
 
-                    ' Double-clicking the tray icon restores the window through men5.
-                    AddHandler NotifyIcon1.DoubleClick, AddressOf men5
+                    ' Double-clicking the tray icon restores the window through TrayDoubleClick.
+                    AddHandler NotifyIcon1.DoubleClick, AddressOf TrayDoubleClick
 
                     If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 0 Then
-                        m1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+                        trayMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
                     End If
                     If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "velrivan.ContextMenu", Nothing) = 1 Then
-                        m1.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
+                        trayMenu.RenderMode = System.Windows.Forms.ToolStripRenderMode.ManagerRenderMode
                     End If
                     ' An empty or missing value keeps the default color. A stored value is converted
                     ' to an Integer and read as a packed ARGB color.
                     Dim color As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "color", Nothing)
                     Dim forecolor As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", "fore color", Nothing)
                     If Len(color) <> 0 Then
-                        m1.BackColor = System.Drawing.Color.FromArgb(color)
+                        trayMenu.BackColor = System.Drawing.Color.FromArgb(color)
                     End If
                     If Len(forecolor) <> 0 Then
-                        m1.ForeColor = System.Drawing.Color.FromArgb(forecolor)
+                        trayMenu.ForeColor = System.Drawing.Color.FromArgb(forecolor)
                     End If
                     ' This is the step that keeps the application running. It must stay after all
                     ' the menu setup.
@@ -156,21 +155,21 @@ Partial Public Class Form1
         End Try
     End Sub
 
-    Private Sub men5()
+    Private Sub TrayDoubleClick()
 
         Me.Show()
         Me.WindowState = FormWindowState.Normal
         NotifyIcon1.Visible = False
     End Sub
 
-    Private Sub men1()
+    Private Sub TrayRestore()
         WindowState = FormWindowState.Normal
         ShowInTaskbar = True
         Me.Show()
         NotifyIcon1.Visible = False
     End Sub
 
-    Private Sub men2()
+    Private Sub TrayStartMenu()
         Try
             Process.Start(Application.StartupPath + "\menu.exe")
         Catch ex As Exception
@@ -180,13 +179,13 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub men3()
+    Private Sub TrayAbout()
         AboutBox1.Show()
 
     End Sub
 
-    Private Sub men4()
-        exitt = 0
+    Private Sub TrayExit()
+        hideOnClose = 0
         Application.Exit()
     End Sub
 
@@ -252,7 +251,7 @@ Partial Public Class Form1
         If e.KeyCode = Keys.V And e.Control Then
             Try
                 ' Only numeric clipboard text is pasted. It replaces the display but is appended
-                ' to Label1. If sign_Indicator is neither 0 nor 1, nothing is pasted, but fl is
+                ' to Label1. If sign_Indicator is neither 0 nor 1, nothing is pasted, but numberEntered is
                 ' still set to 1.
                 If IsNumeric(My.Computer.Clipboard.GetText) Then
                     If sign_Indicator = 0 Then
@@ -263,7 +262,7 @@ Partial Public Class Form1
                         Label1.Text += My.Computer.Clipboard.GetText
                         sign_Indicator = 0
                     End If
-                    fl = 1
+                    numberEntered = 1
                 End If
             Catch ex As Exception
 

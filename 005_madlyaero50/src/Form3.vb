@@ -15,7 +15,7 @@ Public Class Form3
     End Sub
 
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Call DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, sender.Height, 0))
+        Call DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Me.Height, 0))
         ' The window docks to Form1's right edge, top aligned: Form1 at (100, 50) with width 300
         ' gives (400, 50).
         Me.Location = New Point(Form1.Location.X + Form1.Width, Form1.Location.Y)
@@ -46,7 +46,7 @@ Public Class Form3
         End If
     End Sub
 
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub Form3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left And Me.WindowState <> FormWindowState.Maximized Then
             ReleaseCapture()
             ' WM_NCLBUTTONDOWN with HTCAPTION lets a drag on the client area move the window.
