@@ -9,9 +9,9 @@ Partial Public Class Form1
         ' Each step has its own Try, so one failing step, such as a missing image or registry
         ' value, is appended to errorForm with its tag and the later steps still run.
         Try
-            Dim vers As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
+            Dim language As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Language", "Language", Nothing)
             Dim reg As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\reg", "reg", Nothing)
-            If Len(vers) = 0 Or reg = 0 Then
+            If Len(language) = 0 Or reg = 0 Then
                 Process.Start(Application.StartupPath & "\" & "primary window.exe")
                 Me.Close()
             End If
@@ -59,7 +59,7 @@ Partial Public Class Form1
             RadioButton3.Text = lines(110)
             GroupBox3.Text = lines(111)
             Label6.Text = lines(112)
-            TextBox1.Text = chart()
+            TextBox1.Text = DecimalSeparator()
             GroupBox4.Text = lines(113)
             Label7.Text = lines(114)
             Button3.Text = lines(115)
@@ -227,8 +227,8 @@ Partial Public Class Form1
             Dim folders As New DirectoryInfo(Application.StartupPath & "\Language")
             Dim files() As FileInfo
             files = folders.GetFiles("*.lng")
-            For Each R In files
-                Dim fileName As String = R.Name
+            For Each languageFile In files
+                Dim fileName As String = languageFile.Name
                 ' Drops the 4-character ".lng" extension. For example "English.lng" becomes
                 ' "English".
                 fileName = fileName.Remove(fileName.Length - 4, 4)
@@ -272,24 +272,24 @@ Partial Public Class Form1
     ''' the result is the decimal separator. For example "0.5" has length 3, and Mid from 2 for 1
     ''' character gives ".".
     ''' </summary>
-    Function chart() As String
-        Dim lol As String
-        lol = 0.5
-        lol = Mid(lol, 2, Len(lol) - 2)
-        Return lol
+    Function DecimalSeparator() As String
+        Dim separator As String
+        separator = 0.5
+        separator = Mid(separator, 2, Len(separator) - 2)
+        Return separator
     End Function
     ''' <summary>
     ''' Returns the length of the culture-formatted 0.5 as text, except that a length of 3 becomes
     ''' "0". For example "0.5" gives "0".
     ''' </summary>
     Function charts() As String
-        Dim lol As String
-        lol = 0.5
-        lol = lol.Length
-        If lol = 3 Then
-            lol = 0
+        Dim length As String
+        length = 0.5
+        length = length.Length
+        If length = 3 Then
+            length = 0
         End If
-        Return lol
+        Return length
     End Function
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         Dim isAeroEnabled As Integer = 0
@@ -326,9 +326,9 @@ Partial Public Class Form1
         If Label1.Left >= (Me.Width / 2) - (Label1.Width / 2) Then
             Exit Sub
         End If
-        ' anim records which section is open so that Timer2 runs the matching reverse animation
+        ' openSection records which section is open so that Timer2 runs the matching reverse animation
         ' when the back picture is clicked.
-        anim = 1
+        openSection = 1
         Panel3.Hide()
         Timer1.Enabled = True
     End Sub
@@ -378,9 +378,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
-        ' Only the branch matching anim runs. Steps are 4 px, so a label can stop up to 3 px past
+        ' Only the branch matching openSection runs. Steps are 4 px, so a label can stop up to 3 px past
         ' its threshold.
-        If anim = 1 Then
+        If openSection = 1 Then
             Label1.Left = Label1.Left - 4
             Label2.Top = Label2.Top - 2
             Label3.Top = Label3.Top - 2
@@ -391,7 +391,7 @@ Partial Public Class Form1
                 Timer2.Enabled = False
             End If
         End If
-        If anim = 2 Then
+        If openSection = 2 Then
             Label2.Left = Label2.Left - 4
             Label1.Top = Label1.Top - 4
             Label3.Top = Label3.Top - 4
@@ -402,7 +402,7 @@ Partial Public Class Form1
                 Timer2.Enabled = False
             End If
         End If
-        If anim = 3 Then
+        If openSection = 3 Then
             Label2.Top = Label2.Top - 4
             Label1.Top = Label1.Top - 4
             Label3.Left = Label3.Left + 4
@@ -420,8 +420,8 @@ Partial Public Class Form1
         If Label2.Left >= (Me.Width / 2) - (Label2.Width / 2) Then
             Exit Sub
         End If
-        ' anim = 2 selects the Label2 branch in Timer2 for closing this section.
-        anim = 2
+        ' openSection = 2 selects the Label2 branch in Timer2 for closing this section.
+        openSection = 2
         Panel2.Hide()
         Timer3.Enabled = True
     End Sub

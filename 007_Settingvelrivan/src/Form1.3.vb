@@ -5,7 +5,7 @@ Imports System.Diagnostics
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim anim As String
+    Dim openSection As Integer
 
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
@@ -52,8 +52,7 @@ Partial Public Class Form1
         If Label3.Left <= Me.Width / 2 - Label3.Width / 2 Then
 
         Else
-            ' anim is a String, so this stores the text "3".
-            anim = 3
+            openSection = 3
             Timer4.Enabled = True
         End If
     End Sub
@@ -114,15 +113,15 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim FD1 As New OpenFileDialog
+        Dim imageDialog As New OpenFileDialog
 
 
         ' lines must hold at least 210 entries, because indexes 208 and 209 supply the localized
         ' filter label and title.
-        FD1.Filter = lines(208) & "(*.bmp, *.gif, *.jpg, *.png)|*.bmp;*.gif;*.jpg;*png"
-        FD1.Title = lines(209)
-        If (FD1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path images", FD1.FileName)
+        imageDialog.Filter = lines(208) & "(*.bmp, *.gif, *.jpg, *.png)|*.bmp;*.gif;*.jpg;*png"
+        imageDialog.Title = lines(209)
+        If (imageDialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path images", imageDialog.FileName)
         End If
 
     End Sub
@@ -135,11 +134,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim FD2 As New OpenFileDialog
-        FD2.Filter = lines(208) & "(*.bmp, *.gif, *.jpg, *.png)|*.bmp;*.gif;*.jpg;*png"
-        FD2.Title = lines(209)
-        If (FD2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", FD2.FileName)
+        Dim imageDialog As New OpenFileDialog
+        imageDialog.Filter = lines(208) & "(*.bmp, *.gif, *.jpg, *.png)|*.bmp;*.gif;*.jpg;*png"
+        imageDialog.Title = lines(209)
+        If (imageDialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path image button", imageDialog.FileName)
             ' Choosing a button image also sets "style button" to the string "1".
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "style button", "1")
 
@@ -154,24 +153,24 @@ Partial Public Class Form1
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-        Dim cd2 As New ColorDialog
+        Dim dialog As New ColorDialog
 
-        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+        If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
             ' ToArgb gives a signed 32-bit ARGB value stored as a DWORD, e.g. opaque red is
             ' &HFFFF0000, read back as -65536.
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "Color display", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "Color display", dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
 
 
         End If
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
-        Dim cd2 As New ColorDialog
+        Dim dialog As New ColorDialog
 
-        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+        If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
         End If
     End Sub
 
@@ -211,8 +210,8 @@ Partial Public Class Form1
                 ' The default text is converted to Decimal under the current culture, so it must
                 ' parse there and fall between the 0.01 Minimum and 0.1 Maximum just set, or the
                 ' assignment throws.
-                NumericUpDown3.Value = 0 & chart() & "01"
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", 0 & chart() & "01")
+                NumericUpDown3.Value = 0 & DecimalSeparator() & "01"
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", 0 & DecimalSeparator() & "01")
             End If
             NumericUpDown3.Value = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "animation speed opacity", Nothing)
         End If
@@ -258,14 +257,14 @@ Partial Public Class Form1
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         Try
-            Dim cd3 As New FontDialog
+            Dim dialog As New FontDialog
 
-            If (cd3.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-                Button25.Font = cd3.Font
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", cd3.Font.Name)
+            If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+                Button25.Font = dialog.Font
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", dialog.Font.Name)
                 ' Font.Size is a Single, not an Integer, so SetValue stores it as REG_SZ text in
                 ' the current culture's format, e.g. "9.75" or "9,75".
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", cd3.Font.Size)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", dialog.Font.Size)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
@@ -274,14 +273,14 @@ Partial Public Class Form1
 
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Try
-            Dim cd3 As New FontDialog
+            Dim dialog As New FontDialog
 
-            If (cd3.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 ' Same as Button9, but the font goes to the separate "... 2" keys. Both handlers
                 ' preview the font on Button25.
-                Button25.Font = cd3.Font
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name 2", cd3.Font.Name)
-                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size 2", cd3.Font.Size)
+                Button25.Font = dialog.Font
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name 2", dialog.Font.Name)
+                My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size 2", dialog.Font.Size)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information)
@@ -497,9 +496,9 @@ Partial Public Class Form1
     ''' display colour: ARGB in a DWord.
     ''' </summary>
     Private Sub Button18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button18.Click, Button22.Click
-        Dim cd2 As New ColorDialog
-        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", If(sender Is Button18, "color", "fore color"), cd2.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
+        Dim dialog As New ColorDialog
+        If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\Context Menu", If(sender Is Button18, "color", "fore color"), dialog.Color.ToArgb, Microsoft.Win32.RegistryValueKind.DWord)
         End If
     End Sub
 
@@ -508,12 +507,12 @@ Partial Public Class Form1
     ''' the name of the known colour with the picked value, where there is one.
     ''' </summary>
     Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button23.Click
-        Dim cd2 As New ColorDialog
-        If (cd2.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            Dim glow As Color = cd2.Color
+        Dim dialog As New ColorDialog
+        If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            Dim glow As Color = dialog.Color
             For Each k As KnownColor In [Enum].GetValues(GetType(KnownColor))
                 Dim known As Color = Color.FromKnownColor(k)
-                If Not known.IsSystemColor AndAlso known.ToArgb() = cd2.Color.ToArgb() Then glow = known
+                If Not known.IsSystemColor AndAlso known.ToArgb() = dialog.Color.ToArgb() Then glow = known
             Next
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\setting", "glow", glow.Name)
         End If
@@ -521,10 +520,10 @@ Partial Public Class Form1
 
     ''' <summary>The calculator's display font, name and size, as Button9 stores the key font.</summary>
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        Dim cd3 As New FontDialog
-        If (cd3.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", cd3.Font.Name)
-            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", cd3.Font.Size)
+        Dim dialog As New FontDialog
+        If (dialog.ShowDialog() = Windows.Forms.DialogResult.OK) Then
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", dialog.Font.Name)
+            My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", dialog.Font.Size)
         End If
     End Sub
 End Class

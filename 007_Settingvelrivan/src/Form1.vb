@@ -58,9 +58,8 @@ Partial Public Class Form1
             loads()
             Dim hWnd As IntPtr = Me.Handle     'Provide the hWnd of the form you want to extend
             ' The third value is the top inset, set to the form's height so the glass frame covers
-            ' the whole client height. sender must be the form, because Height is looked up at run
-            ' time.
-            Dim marInset As New Rectangle(0, 0, sender.Height, 0)  'Construct the rectangle to indicate margins: left, right, top & bottom
+            ' the whole client height.
+            Dim marInset As New Rectangle(0, 0, Me.Height, 0)  'Construct the rectangle to indicate margins: left, right, top & bottom
             DwmExtendFrameIntoClientArea(hWnd, marInset)     'Call the ExtendFrame into client area
             ' The error indicator shows while the error log holds text.
             If errorForm.RichTextBox1.Text.Length <> 0 Then PictureBox3.Show()

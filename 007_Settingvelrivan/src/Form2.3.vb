@@ -395,10 +395,10 @@ Partial Public Class Form2
 
     ''' <summary>
     ''' Shows the option block: Button27 and Button29 through Button52. Button28 is left out, since
-    ''' Button28_Click hides it on its own. This list must match rejmHide so the block shows and
+    ''' Button28_Click hides it on its own. This list must match HideExtendedKeys so the block shows and
     ''' hides as a whole.
     ''' </summary>
-    Private Sub rejm()
+    Private Sub ShowExtendedKeys()
 
 
         Button27.Show()
@@ -449,7 +449,7 @@ Partial Public Class Form2
 
     End Sub
 
-    Private Sub rejmHide()
+    Private Sub HideExtendedKeys()
 
         Button27.Hide()
 

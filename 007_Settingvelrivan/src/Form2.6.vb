@@ -11,68 +11,68 @@ Partial Public Class Form2
     ''' Each of these loaders catches everything itself, so one bad or missing file never stops the
     ''' others from running.
     ''' </summary>
-    Private Sub buttonSizII()
+    Private Sub button_size()
 
         Try
 
-            Dim lines() As String
-            lines = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\buttonSize")
+            Dim values() As String
+            values = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\buttonSize")
 
             ' Each string is implicitly converted to Integer. A non-numeric line throws and is
             ' logged. Buttons resized before the failing line keep their new size, and the rest
             ' keep their designer size.
-            Button1.Size = New Size(lines(0), lines(1))
-            Button2.Size = New Size(lines(2), lines(3))
-            Button3.Size = New Size(lines(4), lines(5))
-            Button4.Size = New Size(lines(6), lines(7))
-            Button5.Size = New Size(lines(8), lines(9))
-            Button6.Size = New Size(lines(10), lines(11))
-            Button7.Size = New Size(lines(12), lines(13))
-            Button8.Size = New Size(lines(14), lines(15))
-            Button9.Size = New Size(lines(16), lines(17))
-            Button10.Size = New Size(lines(18), lines(19))
-            Button11.Size = New Size(lines(20), lines(21))
-            Button12.Size = New Size(lines(22), lines(23))
-            Button13.Size = New Size(lines(24), lines(25))
-            Button14.Size = New Size(lines(26), lines(27))
-            Button15.Size = New Size(lines(28), lines(29))
-            Button16.Size = New Size(lines(30), lines(31))
-            Button17.Size = New Size(lines(32), lines(33))
-            Button18.Size = New Size(lines(34), lines(35))
-            Button19.Size = New Size(lines(36), lines(37))
-            Button20.Size = New Size(lines(38), lines(39))
-            Button21.Size = New Size(lines(40), lines(41))
-            Button22.Size = New Size(lines(42), lines(43))
-            Button23.Size = New Size(lines(44), lines(45))
-            Button24.Size = New Size(lines(46), lines(47))
-            Button25.Size = New Size(lines(48), lines(49))
-            Button26.Size = New Size(lines(50), lines(51))
-            Button27.Size = New Size(lines(52), lines(53))
-            Button28.Size = New Size(lines(54), lines(55))
-            Button29.Size = New Size(lines(56), lines(57))
-            Button30.Size = New Size(lines(58), lines(59))
-            Button31.Size = New Size(lines(60), lines(61))
-            Button32.Size = New Size(lines(62), lines(63))
-            Button33.Size = New Size(lines(64), lines(65))
-            Button34.Size = New Size(lines(66), lines(67))
-            Button35.Size = New Size(lines(68), lines(69))
-            Button36.Size = New Size(lines(70), lines(71))
-            Button37.Size = New Size(lines(72), lines(73))
-            Button38.Size = New Size(lines(74), lines(75))
-            Button39.Size = New Size(lines(76), lines(77))
-            Button40.Size = New Size(lines(78), lines(79))
-            Button41.Size = New Size(lines(80), lines(81))
-            Button42.Size = New Size(lines(82), lines(83))
-            Button43.Size = New Size(lines(84), lines(85))
-            Button44.Size = New Size(lines(86), lines(87))
-            Button45.Size = New Size(lines(88), lines(89))
-            Button46.Size = New Size(lines(90), lines(91))
-            Button47.Size = New Size(lines(92), lines(93))
-            Button48.Size = New Size(lines(94), lines(95))
-            Button49.Size = New Size(lines(96), lines(97))
-            Button50.Size = New Size(lines(98), lines(99))
-            Button51.Size = New Size(lines(100), lines(101))
-            Button52.Size = New Size(lines(102), lines(103))
+            Button1.Size = New Size(values(0), values(1))
+            Button2.Size = New Size(values(2), values(3))
+            Button3.Size = New Size(values(4), values(5))
+            Button4.Size = New Size(values(6), values(7))
+            Button5.Size = New Size(values(8), values(9))
+            Button6.Size = New Size(values(10), values(11))
+            Button7.Size = New Size(values(12), values(13))
+            Button8.Size = New Size(values(14), values(15))
+            Button9.Size = New Size(values(16), values(17))
+            Button10.Size = New Size(values(18), values(19))
+            Button11.Size = New Size(values(20), values(21))
+            Button12.Size = New Size(values(22), values(23))
+            Button13.Size = New Size(values(24), values(25))
+            Button14.Size = New Size(values(26), values(27))
+            Button15.Size = New Size(values(28), values(29))
+            Button16.Size = New Size(values(30), values(31))
+            Button17.Size = New Size(values(32), values(33))
+            Button18.Size = New Size(values(34), values(35))
+            Button19.Size = New Size(values(36), values(37))
+            Button20.Size = New Size(values(38), values(39))
+            Button21.Size = New Size(values(40), values(41))
+            Button22.Size = New Size(values(42), values(43))
+            Button23.Size = New Size(values(44), values(45))
+            Button24.Size = New Size(values(46), values(47))
+            Button25.Size = New Size(values(48), values(49))
+            Button26.Size = New Size(values(50), values(51))
+            Button27.Size = New Size(values(52), values(53))
+            Button28.Size = New Size(values(54), values(55))
+            Button29.Size = New Size(values(56), values(57))
+            Button30.Size = New Size(values(58), values(59))
+            Button31.Size = New Size(values(60), values(61))
+            Button32.Size = New Size(values(62), values(63))
+            Button33.Size = New Size(values(64), values(65))
+            Button34.Size = New Size(values(66), values(67))
+            Button35.Size = New Size(values(68), values(69))
+            Button36.Size = New Size(values(70), values(71))
+            Button37.Size = New Size(values(72), values(73))
+            Button38.Size = New Size(values(74), values(75))
+            Button39.Size = New Size(values(76), values(77))
+            Button40.Size = New Size(values(78), values(79))
+            Button41.Size = New Size(values(80), values(81))
+            Button42.Size = New Size(values(82), values(83))
+            Button43.Size = New Size(values(84), values(85))
+            Button44.Size = New Size(values(86), values(87))
+            Button45.Size = New Size(values(88), values(89))
+            Button46.Size = New Size(values(90), values(91))
+            Button47.Size = New Size(values(92), values(93))
+            Button48.Size = New Size(values(94), values(95))
+            Button49.Size = New Size(values(96), values(97))
+            Button50.Size = New Size(values(98), values(99))
+            Button51.Size = New Size(values(100), values(101))
+            Button52.Size = New Size(values(102), values(103))
 
         Catch ex As Exception
             ' Each method appends a distinct tag to the shared log, which is the only way to tell
@@ -92,16 +92,16 @@ Partial Public Class Form2
             ' The registry value gives only the folder. If it is missing, the path becomes just
             ' the file name with a leading backslash, the read normally fails, and the failure is
             ' logged rather than stopping the form.
-            Dim lines() As String
+            Dim values() As String
 
             ' The file holds the X coordinate on its first line and the Y coordinate on its
             ' second. Any lines after that are ignored, and fewer than two lines throws and is
             ' logged.
-            lines = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaylocation")
+            values = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaylocation")
 
             ' The location is relative to the form's client area, so a saved point outside the
             ' current form size leaves the panel partly or fully out of view.
-            Panel1.Location = New Point(lines(0), lines(1))
+            Panel1.Location = New Point(values(0), values(1))
 
         Catch ex As Exception
 
@@ -115,12 +115,12 @@ Partial Public Class Form2
 
         Try
 
-            Dim lines() As String
+            Dim values() As String
 
             ' The file holds the width on its first line and the height on its second, read the
             ' same way as displaylocation.
-            lines = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaySize")
-            Panel1.Size = New Size(lines(0), lines(1))
+            values = System.IO.File.ReadAllLines(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "path folder setting PL", Nothing) & "\displaySize")
+            Panel1.Size = New Size(values(0), values(1))
 
         Catch ex As Exception
             errorForm.RichTextBox1.Text = errorForm.RichTextBox1.Text & vbNewLine & ex.Message & "(error save - 7)"
@@ -279,30 +279,30 @@ Partial Public Class Form2
 
         Try
 
-            Dim fon As String
-            Dim fon2 As String
-            Dim siz As String
-            Dim siz2 As String
+            Dim fontName As String
+            Dim fontName2 As String
+            Dim fontSize As String
+            Dim fontSize2 As String
 
-            fon = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", Nothing)
-            siz = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", Nothing)
+            fontName = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", Nothing)
+            fontSize = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", Nothing)
 
             ' If either registry value is missing, GetValue returns Nothing and .Length throws.
             ' The catch logs it and the Show calls below never run. And does not short-circuit, so
             ' both lengths are always evaluated.
-            If siz.Length <> 0 And fon.Length <> 0 Then
+            If fontSize.Length <> 0 And fontName.Length <> 0 Then
                 ' The size string is implicitly converted to a number and is read as pixels, not
                 ' points. For example, "16" gives a 16-pixel em height whatever the screen DPI.
-                Label1.Font = New System.Drawing.Font(fon, siz, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+                Label1.Font = New System.Drawing.Font(fontName, fontSize, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
             End If
             '--------------------------------------------------------------------------------------
-            fon2 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", Nothing)
+            fontName2 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 font", Nothing)
             ' These are the same registry values read above, so displayText always gets the same
             ' font and size as Label1.
-            siz2 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", Nothing)
+            fontSize2 = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display2 size", Nothing)
 
-            If siz2.Length <> 0 And fon2.Length <> 0 Then
-                displayText.Font = New System.Drawing.Font(fon2, siz2, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
+            If fontSize2.Length <> 0 And fontName2.Length <> 0 Then
+                displayText.Font = New System.Drawing.Font(fontName2, fontSize2, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Pixel)
             End If
             '-------------------------------------------------------------------------------
 
@@ -318,15 +318,15 @@ Partial Public Class Form2
     End Sub
 #Region "get number correction"
     '---------------------------------------------------------------------
-    Function chart() As String
+    Function DecimalSeparator() As String
 
         ' CStr uses the current culture, so this yields "0.5" or "0,5" depending on the machine's
         ' regional settings.
-        chart = CStr(0.5)
+        DecimalSeparator = CStr(0.5)
         ' Mid drops the first and last characters, leaving only the decimal separator. For "0,5"
         ' (length 3) it takes 1 character from position 2 and returns ",". For "0.5" it returns
         ' ".".
-        chart = Mid(chart, 2, Len(chart) - 2)
+        DecimalSeparator = Mid(DecimalSeparator, 2, Len(DecimalSeparator) - 2)
 
     End Function
 

@@ -3,7 +3,7 @@ Partial Public Class Form2
 
     Friend WithEvents FormSize As System.Windows.Forms.Timer
 
-    Private formSizeTimer As String
+    Private formSizeTimer As Integer
     ''' <summary>
     ''' One flag shared by every draggable button. A corner press on any of them sets it, and all of
     ''' their MouseMove handlers read it.
@@ -372,7 +372,6 @@ Partial Public Class Form2
         ' The registry value NormX is compared with Me.Width through late binding. A window that
         ' is already no wider than NormX does not start shrinking.
         If Me.Width <= My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form\size", "NormX", Nothing) Then Exit Sub
-        ' Under late binding the integer 1 is stored as the text "1" in this String field.
         formSizeTimer = 1
         Button28.Show()
         ' Button28 is shown before the FormSize timer is enabled.

@@ -11,7 +11,7 @@ Partial Public Class Form2
     Dim fontButton As String
 
     Dim font_Button As Object
-    Dim sizetButton As Object
+    Dim sizeButton As Object
 
     Dim modVELRIVAN As Boolean
     Dim lines() As String
@@ -58,7 +58,7 @@ Partial Public Class Form2
                 ' whole layout restore. Every "Length <> False" test below follows the same rule.
                 If folder_setting.Length <> False Then
                     button_poz()  'button location in form2
-                    buttonSizII()  'load buttons resize in form2 (normal)
+                    button_size()  'load buttons resize in form2 (normal)
                     displPoz()  'location display in Form2
                     displSize()  'resize display in Form2
                     displayFont()  'conect label to display with fonts
@@ -69,7 +69,7 @@ Partial Public Class Form2
 
             End Try
 
-            Button12.Text = chart
+            Button12.Text = DecimalSeparator
             Try
                 Me.Text = lines(197)
             Catch ex As Exception
@@ -89,12 +89,12 @@ Partial Public Class Form2
 
             'check if the version is  normal or  lite
 
-            Dim str_vers As String
-            str_vers = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", Nothing)
+            Dim lite As String
+            lite = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\lite", "lite", Nothing)
 
             ' Only a value equal to 0 applies the saved colours, fonts and images. Any other value
             ' goes straight on to position and menus.
-            If str_vers = 0 Then
+            If lite = 0 Then
 
                 Dim pathImage As String
                 'load background image
@@ -188,14 +188,14 @@ Partial Public Class Form2
                     errorForm.RichTextBox1.Text &= vbCrLf & ex.Message & "(error - 21)"
                 End Try
 
-                Dim buttonNames As String
-                buttonNames = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "standard in floating ...", Nothing)
+                Dim storedSeparator As String
+                storedSeparator = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "standard in floating ...", Nothing)
                 Try
-                    If buttonNames.Length <> False Then
+                    If storedSeparator.Length <> False Then
                         ' Only "." or "," replaces the separator text. Any other stored value
-                        ' leaves the text set from chart.
-                        If buttonNames = "." Or buttonNames = "," Then
-                            Button12.Text = buttonNames
+                        ' leaves the text set from DecimalSeparator.
+                        If storedSeparator = "." Or storedSeparator = "," Then
+                            Button12.Text = storedSeparator
                         End If
                     End If
                 Catch ex As Exception
@@ -206,14 +206,14 @@ Partial Public Class Form2
                 '  change font buttons 
                 '=======================================
                 Try
-                    ' The saved key font is read into the fields first, as nCon5 does. Without it
+                    ' The saved key font is read into the fields first, as KeyFont does. Without it
                     ' .Length throws and error 23 is logged.
                     font_Button = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", Nothing)
-                    sizetButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
+                    sizeButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
                     fontButton = font_Button
-                    Dim sizeFont As String = sizetButton
+                    Dim sizeFont As String = sizeButton
                     If fontButton.Length <> False And sizeFont.Length <> False Then
-                        Button1.Font = New Font(fontButton, sizetButton, FontStyle.Regular)
+                        Button1.Font = New Font(fontButton, sizeButton, FontStyle.Regular)
                         FontButton_load()
                     End If
                 Catch ex As Exception
@@ -280,7 +280,7 @@ Partial Public Class Form2
                     Me.Top = posFormY
                 End If
 
-                ' Only the value 1 turns these image settings on. clic_ncon2 writes 0 to turn the
+                ' Only the value 1 turns these image settings on. ZoomKeyImages writes 0 to turn the
                 ' button image setting off.
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button image setting", Nothing) = 1 Then buttonImageS()
                 If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "display image setting", Nothing) = 1 Then displayImageS()
@@ -297,7 +297,7 @@ Partial Public Class Form2
             ' The Rectangle fields are passed in the order X, Y, Width, Height, which fill the DWM
             ' margins left, right, top and bottom. Here the top margin equals the form height, so
             ' the frame extends down over the whole client area.
-            Dim margins As System.Drawing.Rectangle = New System.Drawing.Rectangle(0, 0, sender.Height, 0)
+            Dim margins As System.Drawing.Rectangle = New System.Drawing.Rectangle(0, 0, Me.Height, 0)
             ' This call shares one Try with all the menu building below. If it throws, neither
             ' context menu is built.
             DwmExtendFrameIntoClientArea(Me.Handle, margins)
@@ -347,46 +347,46 @@ Partial Public Class Form2
             Panel1.ContextMenuStrip = mnu
 
 
-            Dim cmenuitem10 As New ToolStripMenuItem
-            cmenuitem10.Text = lines(201)
-            AddHandler cmenuitem10.Click, AddressOf nCon6
+            Dim secondKeyFontItem As New ToolStripMenuItem
+            secondKeyFontItem.Text = lines(201)
+            AddHandler secondKeyFontItem.Click, AddressOf SecondKeyFont
 
-            Dim cmenuitem11 As New ToolStripMenuItem
-            cmenuitem11.Text = lines(202)
+            Dim keyImageItem As New ToolStripMenuItem
+            keyImageItem.Text = lines(202)
 
-            AddHandler cmenuitem11.Click, AddressOf nCon1
+            AddHandler keyImageItem.Click, AddressOf KeyImage
 
-            Dim cmenuitem12 As New ToolStripMenuItem
-            cmenuitem12.Text = lines(203)
+            Dim keyFontItem As New ToolStripMenuItem
+            keyFontItem.Text = lines(203)
 
-            AddHandler cmenuitem12.Click, AddressOf nCon5
+            AddHandler keyFontItem.Click, AddressOf KeyFont
 
-            Dim cmenuitem13 As New ToolStripMenuItem
-            cmenuitem13.Text = lines(204)
+            Dim keyColorItem As New ToolStripMenuItem
+            keyColorItem.Text = lines(204)
 
-            AddHandler cmenuitem13.Click, AddressOf nCon2
+            AddHandler keyColorItem.Click, AddressOf KeyColor
 
-            Dim cmenuitem15 As New ToolStripMenuItem
-            cmenuitem15.Text = lines(205)
+            Dim transparentKeysItem As New ToolStripMenuItem
+            transparentKeysItem.Text = lines(205)
 
-            AddHandler cmenuitem15.Click, AddressOf nCon3
+            AddHandler transparentKeysItem.Click, AddressOf TransparentKeys
 
-            Dim cmenuitemCol As New ToolStripMenuItem
-            cmenuitemCol.Text = lines(206)
+            Dim keyTextColorItem As New ToolStripMenuItem
+            keyTextColorItem.Text = lines(206)
 
-            AddHandler cmenuitemCol.Click, AddressOf nCon4
+            AddHandler keyTextColorItem.Click, AddressOf KeyTextColor
 
             ' The order of Add calls, including the "-" separators, sets the order of items in the
             ' menu the user sees.
-            ContextMenuStrip1.Items.Add(cmenuitem10)
+            ContextMenuStrip1.Items.Add(secondKeyFontItem)
             ContextMenuStrip1.Items.Add("-")
-            ContextMenuStrip1.Items.Add(cmenuitem11)
-            ContextMenuStrip1.Items.Add(cmenuitem13)
+            ContextMenuStrip1.Items.Add(keyImageItem)
+            ContextMenuStrip1.Items.Add(keyColorItem)
             ContextMenuStrip1.Items.Add("-")
-            ContextMenuStrip1.Items.Add(cmenuitem12)
+            ContextMenuStrip1.Items.Add(keyFontItem)
             ContextMenuStrip1.Items.Add("-")
-            ContextMenuStrip1.Items.Add(cmenuitem15)
-            ContextMenuStrip1.Items.Add(cmenuitemCol)
+            ContextMenuStrip1.Items.Add(transparentKeysItem)
+            ContextMenuStrip1.Items.Add(keyTextColorItem)
 
         Catch ex As Exception
             errorForm.RichTextBox1.Text &= vbCrLf & ex.Message & "(error - 28)"
@@ -398,7 +398,7 @@ Partial Public Class Form2
     End Sub
 
 
-    Private Sub nCon6()
+    Private Sub SecondKeyFont()
 
 
         Try
@@ -421,7 +421,7 @@ Partial Public Class Form2
 
 
 
-    Private Sub nCon5()
+    Private Sub KeyFont()
 
         Dim fontDialog1 As FontDialog
         Try
@@ -437,12 +437,12 @@ Partial Public Class Form2
                 'FONT:
 
                 font_Button = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button font name", Nothing)
-                sizetButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
+                sizeButton = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "button size", Nothing)
                 fontButton = font_Button
-                sizeFont = sizetButton
+                sizeFont = sizeButton
 
                 If fontButton.Length <> False And sizeFont.Length <> False Then
-                    Button1.Font = New Font(fontButton, sizetButton, FontStyle.Regular)
+                    Button1.Font = New Font(fontButton, sizeButton, FontStyle.Regular)
                     FontButton_load()
                 End If
 
@@ -457,7 +457,7 @@ Partial Public Class Form2
         End Try
 
     End Sub
-    Private Sub nCon4()
+    Private Sub KeyTextColor()
 
         Try
             Dim dialog As New ColorDialog
@@ -474,7 +474,7 @@ Partial Public Class Form2
         End Try
 
     End Sub
-    Private Sub nCon3()
+    Private Sub TransparentKeys()
 
         Try
             Button1.BackColor = Color.Transparent
@@ -507,7 +507,7 @@ Partial Public Class Form2
 
 
     End Sub
-    Private Sub nCon2()
+    Private Sub KeyColor()
 
         Try
 
@@ -533,7 +533,7 @@ Partial Public Class Form2
         End Try
 
     End Sub
-    Private Sub nCon1()
+    Private Sub KeyImage()
 
         Try
             Dim dialog As New OpenFileDialog()
@@ -555,9 +555,9 @@ Partial Public Class Form2
                 Dim response As MsgBoxResult
                 response = MsgBox(lines(210), MsgBoxStyle.YesNo)
                 ' A YesNo box returns only Yes or No, so exactly one of these two calls runs.
-                If response = MsgBoxResult.Yes Then clic_ncon1()
-                If response = MsgBoxResult.No Then clic_ncon2()
-                ' backImage tells nCon3 to offer removing this image later.
+                If response = MsgBoxResult.Yes Then StretchKeyImages()
+                If response = MsgBoxResult.No Then ZoomKeyImages()
+                ' backImage tells TransparentKeys to offer removing this image later.
                 backImage = True
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "color button", "536870911", Microsoft.Win32.RegistryValueKind.DWord)
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\velrivan.5.x\form", "style button", 1)
@@ -570,7 +570,7 @@ Partial Public Class Form2
         End Try
     End Sub
 
-    Private Sub clic_ncon2()
+    Private Sub ZoomKeyImages()
         buttonImageS2()
 
         ' Value 0 stops Load from calling buttonImageS on the next open.

@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 Partial Public Class Form2
     Inherits System.Windows.Forms.Form
 
-    Private Sub clic_ncon1()
+    Private Sub StretchKeyImages()
         ' There is no Try here. If buttonImageS throws, the flag is not written and the exception
         ' reaches the caller.
         buttonImageS()
@@ -99,11 +99,11 @@ Partial Public Class Form2
     End Sub
 
     Private Sub form2_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim isAcriveComposition As Integer = 0
-        ' The call fills isAcriveComposition, and any value above zero is taken as composition
+        Dim isActiveComposition As Integer = 0
+        ' The call fills isActiveComposition, and any value above zero is taken as composition
         ' being on.
-        DwmIsCompositionEnabled(isAcriveComposition)
-        If isAcriveComposition > 0 Then
+        DwmIsCompositionEnabled(isActiveComposition)
+        If isActiveComposition > 0 Then
             ' Glass is extended from the frame into the client area by the given margins, and the
             ' form's height is passed so it can reach across the client height.
             DwmExtendFrameIntoClientArea(Me.Handle, New Rectangle(0, 0, Me.Height, 0))
